@@ -1,0 +1,52 @@
+Partial Class mainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents ToolStripStatusLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripProgressBar1 As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents infoToolStripStatusLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DownloadToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UploadToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SortToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TBName9 As System.Windows.Forms.TextBox
+    Friend WithEvents TBAccessCode9 As System.Windows.Forms.TextBox
+    Friend WithEvents TBBlockID9 As System.Windows.Forms.TextBox
+    Friend WithEvents TBPhoneID9 As System.Windows.Forms.TextBox
+    Friend WithEvents TBAptNo9 As System.Windows.Forms.TextBox
+    Friend WithEvents TBID9 As System.Windows.Forms.TextBox
+    Friend WithEvents TBName8 As System.Windows.Forms.TextBox
+    Friend WithEvents TBAccessCode8 As System.Windows.Forms.TextBox
+    Friend WithEvents TBBlockID8 As System.Windows.Forms.TextBox
+    Friend WithEvents TBPhoneID8 As System.Windows.Forms.TextBox
+    Friend WithEvents TBAptNo8 As System.Windows.Forms.TextBox
+    Friend WithEvents TBID8 As System.Windows.Forms.TextBox
+    Friend WithEvents TBName7 As System.Windows.Forms.TextBox
+    Friend WithEvents TBAccessCode7 As System.Windows.Forms.TextBox
+    Friend WithEvents TBBlockID7 As System.Windows.Forms.TextBox
+    Friend WithEvents TBPhoneID7 As System.Windows.Forms.TextBox
+    Friend WithEvents TBAptNo7 As System.Windows.Forms.TextBox
+    Friend WithEvents TBID7 As System.Windows.Forms.TextBox
+    Friend WithEvents TBName6 As System.Windows.Forms.TextBox
+    Friend WithEvents TBAccessCode6 As System.Windows.Forms.TextBox
+    Friend WithEvents TBBlockID6 As System.Windows.Forms.TextBox
+    Friend WithEvents TBPhoneID6 As System.Windows.Forms.TextBox
+    Friend WithEvents TBAptNo6 As System.Windows.Forms.TextBox
+    Friend WithEvents TBID6 As System.Windows.Forms.TextBox
+    Friend WithEvents TBName5 As System.Windows.Forms.TextBox
+    Friend WithEvents TBAccessCode5 As System.Windows.Forms.TextBox
+    Friend WithEvents TBBlockID5 As System.Windows.Forms.TextBox
+    Friend WithEvents TBPhoneID5 As System.Windows.Forms.TextBox
+    Friend WithEvents TBAptNo5 As System.Windows.Forms.TextBox
+    Friend WithEvents TBID5 As System.Windows.Forms.TextBox
+    Friend WithEvents TBName4 As System.Windows.Forms.TextBox
+    Friend WithEvents TBAccessCode4 As System.Windows.Forms.TextBox
+    Friend WithEvents TBBlockID4 As System.Windows.Forms.TextBox
+    Friend WithEvents TBPhoneID4 As System.Windows.Forms.TextBox
+    Friend WithEvents TBAptNo4 As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,54 @@
+Partial Class mainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TBID4 As System.Windows.Forms.TextBox
+    Friend WithEvents TBName3 As System.Windows.Forms.TextBox
+    Friend WithEvents TBAccessCode3 As System.Windows.Forms.TextBox
+    Friend WithEvents TBBlockID3 As System.Windows.Forms.TextBox
+    Friend WithEvents TBPhoneID3 As System.Windows.Forms.TextBox
+    Friend WithEvents TBAptNo3 As System.Windows.Forms.TextBox
+    Friend WithEvents TBID3 As System.Windows.Forms.TextBox
+    Friend WithEvents TBName2 As System.Windows.Forms.TextBox
+    Friend WithEvents TBAccessCode2 As System.Windows.Forms.TextBox
+    Friend WithEvents TBBlockID2 As System.Windows.Forms.TextBox
+    Friend WithEvents TBPhoneID2 As System.Windows.Forms.TextBox
+    Friend WithEvents TBAptNo2 As System.Windows.Forms.TextBox
+    Friend WithEvents TBID2 As System.Windows.Forms.TextBox
+    Friend WithEvents TBName1 As System.Windows.Forms.TextBox
+    Friend WithEvents TBAccessCode1 As System.Windows.Forms.TextBox
+    Friend WithEvents TBBlockID1 As System.Windows.Forms.TextBox
+    Friend WithEvents TBPhoneID1 As System.Windows.Forms.TextBox
+    Friend WithEvents TBAptNo1 As System.Windows.Forms.TextBox
+    Friend WithEvents TBID1 As System.Windows.Forms.TextBox
+    Friend WithEvents LaName As System.Windows.Forms.Label
+    Friend WithEvents LaAccessCode As System.Windows.Forms.Label
+    Friend WithEvents LaBlockID As System.Windows.Forms.Label
+    Friend WithEvents LaPhoneID As System.Windows.Forms.Label
+    Friend WithEvents aptVScrollBar As System.Windows.Forms.VScrollBar
+    Friend WithEvents LaAPTNo As System.Windows.Forms.Label
+    Friend WithEvents LaMem As System.Windows.Forms.Label
+    Friend WithEvents TBName0 As System.Windows.Forms.TextBox
+    Friend WithEvents TBAccessCode0 As System.Windows.Forms.TextBox
+    Friend WithEvents TBBlockID0 As System.Windows.Forms.TextBox
+    Friend WithEvents TBPhoneID0 As System.Windows.Forms.TextBox
+    Friend WithEvents TBAptNo0 As System.Windows.Forms.TextBox
+    Friend WithEvents TBID0 As System.Windows.Forms.TextBox
+    Friend WithEvents VXSerialPort As System.IO.Ports.SerialPort
+    Friend WithEvents serialTimer As System.Windows.Forms.Timer
+    Friend WithEvents NewToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveAsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrintToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImportOldDatToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UploadAllToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UploadOnlyBlockToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripBlockNumber As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents UploadToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents datSaveFileDialog As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents datOpenFileDialog As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents LaMasterCode As System.Windows.Forms.Label
+    Friend WithEvents TBMasterCode As System.Windows.Forms.TextBox
+    Friend WithEvents TBTradeCode As System.Windows.Forms.TextBox
+End Class

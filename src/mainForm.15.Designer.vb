@@ -1,0 +1,57 @@
+Partial Class mainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TBLock4212 As System.Windows.Forms.TextBox
+    Friend WithEvents LaLock4212 As System.Windows.Forms.Label
+    Friend WithEvents TBSpeech4212 As System.Windows.Forms.TextBox
+    Friend WithEvents TBTradeCode4212 As System.Windows.Forms.TextBox
+    Friend WithEvents LaTradeCode4212 As System.Windows.Forms.Label
+    Friend WithEvents TBMasterCode4212 As System.Windows.Forms.TextBox
+    Friend WithEvents LaMasterCode4212 As System.Windows.Forms.Label
+    Friend WithEvents CBSpeechPlaybackUIM138 As System.Windows.Forms.ComboBox
+    Friend WithEvents LaSpeechPlaybackUIM138 As System.Windows.Forms.Label
+    Friend WithEvents LaLogo2UIM138 As System.Windows.Forms.Label
+    Friend WithEvents TBLogo2A As System.Windows.Forms.TextBox
+    Friend WithEvents TBLogo1A As System.Windows.Forms.TextBox
+    Friend WithEvents LaLogo1UIM138 As System.Windows.Forms.Label
+    Friend WithEvents CBMode As System.Windows.Forms.ComboBox
+    Friend WithEvents LaMode As System.Windows.Forms.Label
+    Friend WithEvents CBDateFormat As System.Windows.Forms.ComboBox
+    Friend WithEvents LaDateFormat As System.Windows.Forms.Label
+    Friend WithEvents TBHomeSwitch As System.Windows.Forms.TextBox
+    Friend WithEvents LaHomeSwitch As System.Windows.Forms.Label
+    Friend WithEvents TBAdminCode As System.Windows.Forms.TextBox
+    Friend WithEvents LaAdminCode As System.Windows.Forms.Label
+    Friend WithEvents TBLine3 As System.Windows.Forms.TextBox
+    Friend WithEvents LaLine3 As System.Windows.Forms.Label
+    Friend WithEvents CBDirectCall As System.Windows.Forms.CheckBox
+    Friend WithEvents BuLogoInvert As System.Windows.Forms.Button
+    Friend WithEvents BuTextCentreM1 As System.Windows.Forms.CheckBox
+    Friend WithEvents BuTextCentreM2 As System.Windows.Forms.CheckBox
+    Friend WithEvents BuTextCentreL52 As System.Windows.Forms.CheckBox
+    Friend WithEvents BuTextCentreL51 As System.Windows.Forms.CheckBox
+    Friend WithEvents BuTextCentreL42 As System.Windows.Forms.CheckBox
+    Friend WithEvents BuTextCentreL41 As System.Windows.Forms.CheckBox
+    Friend WithEvents BuTextCentreL32 As System.Windows.Forms.CheckBox
+    Friend WithEvents BuTextCentreL31 As System.Windows.Forms.CheckBox
+    Friend WithEvents BuTextCentreL22 As System.Windows.Forms.CheckBox
+    Friend WithEvents BuTextCentreL21 As System.Windows.Forms.CheckBox
+    Friend WithEvents BuTextCentreL12 As System.Windows.Forms.CheckBox
+    Friend WithEvents BuTextCentreL11 As System.Windows.Forms.CheckBox
+    Friend WithEvents BuTextCentreS2 As System.Windows.Forms.CheckBox
+    Friend WithEvents BuTextCentreS1 As System.Windows.Forms.CheckBox
+    Friend WithEvents BuTextCentreS As System.Windows.Forms.CheckBox
+    Friend WithEvents BuTextCentreM As System.Windows.Forms.CheckBox
+    Friend WithEvents mnuSystem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu2202 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu4212 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuVX2300 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUIM138 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuComms As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPort As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPortList As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents mnuRefreshList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCheckConnection As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuManuallyConnect As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BuClear As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,53 @@
+Partial Class mainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LaCodeApt2 As System.Windows.Forms.Label
+    Friend WithEvents LaCodeApt1 As System.Windows.Forms.Label
+    Friend WithEvents LaCodeApt0 As System.Windows.Forms.Label
+    Friend WithEvents LaLSBytes As System.Windows.Forms.Label
+    Friend WithEvents LaMSBytes As System.Windows.Forms.Label
+    Friend WithEvents LaCodeUserName As System.Windows.Forms.Label
+    Friend WithEvents CBSecurityLevel As System.Windows.Forms.ComboBox
+    Friend WithEvents LaSecurityLevel As System.Windows.Forms.Label
+    Friend WithEvents ToolStripMenuItem115200 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TBFloor9 As System.Windows.Forms.TextBox
+    Friend WithEvents TBFloor8 As System.Windows.Forms.TextBox
+    Friend WithEvents TBFloor7 As System.Windows.Forms.TextBox
+    Friend WithEvents TBFloor6 As System.Windows.Forms.TextBox
+    Friend WithEvents TBFloor5 As System.Windows.Forms.TextBox
+    Friend WithEvents TBFloor4 As System.Windows.Forms.TextBox
+    Friend WithEvents TBFloor3 As System.Windows.Forms.TextBox
+    Friend WithEvents TBFloor2 As System.Windows.Forms.TextBox
+    Friend WithEvents TBFloor1 As System.Windows.Forms.TextBox
+    Friend WithEvents LaFloor As System.Windows.Forms.Label
+    Friend WithEvents TBFloor0 As System.Windows.Forms.TextBox
+    Friend WithEvents LaAptEnable As System.Windows.Forms.Label
+    Friend WithEvents CBAptEnable9 As System.Windows.Forms.CheckBox
+    Friend WithEvents CBAptEnable8 As System.Windows.Forms.CheckBox
+    Friend WithEvents CBAptEnable7 As System.Windows.Forms.CheckBox
+    Friend WithEvents CBAptEnable6 As System.Windows.Forms.CheckBox
+    Friend WithEvents CBAptEnable5 As System.Windows.Forms.CheckBox
+    Friend WithEvents CBAptEnable4 As System.Windows.Forms.CheckBox
+    Friend WithEvents CBAptEnable3 As System.Windows.Forms.CheckBox
+    Friend WithEvents CBAptEnable2 As System.Windows.Forms.CheckBox
+    Friend WithEvents CBAptEnable1 As System.Windows.Forms.CheckBox
+    Friend WithEvents CBAptEnable0 As System.Windows.Forms.CheckBox
+    Friend WithEvents CBBox As System.Windows.Forms.CheckBox
+    Friend WithEvents CBEBox As System.Windows.Forms.CheckBox
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents CBLogoText As System.Windows.Forms.CheckBox
+    Friend WithEvents mnuUploadProx As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUploadCode As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUploadLogo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUploadApartments As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDownloadAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDownloadApartments As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDownloadCodes As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDownloadProx As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDownloadLogo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CBCodeUser0 As System.Windows.Forms.ComboBox
+    Friend WithEvents CBCodeUser9 As System.Windows.Forms.ComboBox
+    Friend WithEvents CBCodeUser8 As System.Windows.Forms.ComboBox
+    Friend WithEvents CBCodeUser7 As System.Windows.Forms.ComboBox
+    Friend WithEvents CBCodeUser6 As System.Windows.Forms.ComboBox
+End Class

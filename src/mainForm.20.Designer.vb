@@ -1,0 +1,54 @@
+Partial Class mainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mnuDownloadCodesProx As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUploadCodeProx As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LaTradeEnd As System.Windows.Forms.Label
+    Friend WithEvents LaTradeStart As System.Windows.Forms.Label
+    Friend WithEvents BuGetTradeStart As System.Windows.Forms.Button
+    Friend WithEvents BuSetTradeStart As System.Windows.Forms.Button
+    Friend WithEvents BuGetTradeEnd As System.Windows.Forms.Button
+    Friend WithEvents BuSetTradeEnd As System.Windows.Forms.Button
+    Friend WithEvents TradeEndTime As System.Windows.Forms.DateTimePicker
+    Friend WithEvents TradeStartTime As System.Windows.Forms.DateTimePicker
+    Friend WithEvents BuClearProx0 As System.Windows.Forms.Button
+    Friend WithEvents BuClearProx9 As System.Windows.Forms.Button
+    Friend WithEvents BuClearProx8 As System.Windows.Forms.Button
+    Friend WithEvents BuClearProx7 As System.Windows.Forms.Button
+    Friend WithEvents BuClearProx6 As System.Windows.Forms.Button
+    Friend WithEvents BuClearProx5 As System.Windows.Forms.Button
+    Friend WithEvents BuClearProx4 As System.Windows.Forms.Button
+    Friend WithEvents BuClearProx3 As System.Windows.Forms.Button
+    Friend WithEvents BuClearProx2 As System.Windows.Forms.Button
+    Friend WithEvents BuClearProx1 As System.Windows.Forms.Button
+    Friend WithEvents BuCodeClear9 As System.Windows.Forms.Button
+    Friend WithEvents BuCodeClear8 As System.Windows.Forms.Button
+    Friend WithEvents BuCodeClear7 As System.Windows.Forms.Button
+    Friend WithEvents BuCodeClear6 As System.Windows.Forms.Button
+    Friend WithEvents BuCodeClear5 As System.Windows.Forms.Button
+    Friend WithEvents BuCodeClear4 As System.Windows.Forms.Button
+    Friend WithEvents BuCodeClear3 As System.Windows.Forms.Button
+    Friend WithEvents BuCodeClear2 As System.Windows.Forms.Button
+    Friend WithEvents BuCodeClear1 As System.Windows.Forms.Button
+    Friend WithEvents BuCodeClear0 As System.Windows.Forms.Button
+    Friend WithEvents BuCodeClear10 As System.Windows.Forms.Button
+    Friend WithEvents BuClearProx10 As System.Windows.Forms.Button
+    Friend WithEvents LaProxType As System.Windows.Forms.Label
+    Friend WithEvents CBProxType As System.Windows.Forms.ComboBox
+    Friend WithEvents TBLogoBytes As System.Windows.Forms.TextBox
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents TBColumns As System.Windows.Forms.TextBox
+    Friend WithEvents TBPages As System.Windows.Forms.TextBox
+    Friend WithEvents PBSelectVertical As System.Windows.Forms.PictureBox
+    Friend WithEvents PBSelectHorizontal As System.Windows.Forms.PictureBox
+    Friend WithEvents CBLogoTextSmall As System.Windows.Forms.CheckBox
+    Friend WithEvents FloorToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FromMemToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CBFloorAutoFrom As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents ToMemToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CBFloorAutoTo As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents FloorToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CBFloorAutoNo As System.Windows.Forms.ToolStripComboBox
+End Class

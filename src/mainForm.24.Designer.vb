@@ -1,0 +1,51 @@
+Partial Class mainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents BuEnable10 As System.Windows.Forms.Button
+    Friend WithEvents BuDisable10 As System.Windows.Forms.Button
+    Friend WithEvents BuCodeEnable10 As System.Windows.Forms.Button
+    Friend WithEvents BuCodeDisable10 As System.Windows.Forms.Button
+    Friend WithEvents mnu2216R1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TabPage10 As System.Windows.Forms.TabPage
+    Friend WithEvents TB_2216_RLY8 As System.Windows.Forms.TextBox
+    Friend WithEvents LA_2216_RLY8 As System.Windows.Forms.Label
+    Friend WithEvents TB_2216_RLY7 As System.Windows.Forms.TextBox
+    Friend WithEvents LA_2216_RLY7 As System.Windows.Forms.Label
+    Friend WithEvents TB_2216_RLY6 As System.Windows.Forms.TextBox
+    Friend WithEvents LA_2216_RLY6 As System.Windows.Forms.Label
+    Friend WithEvents TB_2216_RLY5 As System.Windows.Forms.TextBox
+    Friend WithEvents LA_2216_RLY5 As System.Windows.Forms.Label
+    Friend WithEvents TB_2216_RLY4 As System.Windows.Forms.TextBox
+    Friend WithEvents LA_2216_RLY4 As System.Windows.Forms.Label
+    Friend WithEvents TB_2216_RLY3 As System.Windows.Forms.TextBox
+    Friend WithEvents LA_2216_RLY3 As System.Windows.Forms.Label
+    Friend WithEvents TB_2216_RLY2 As System.Windows.Forms.TextBox
+    Friend WithEvents LA_2216_RLY2 As System.Windows.Forms.Label
+    Friend WithEvents TB_2216_RLY1 As System.Windows.Forms.TextBox
+    Friend WithEvents LA_2216_RLY1 As System.Windows.Forms.Label
+    Friend WithEvents SaveBlockToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BlockIDToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripBlockSave As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents SaveBlockAsToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StripAwayAptLettersToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LaCardNo0 As System.Windows.Forms.TextBox
+    Friend WithEvents LaCardNo9 As System.Windows.Forms.TextBox
+    Friend WithEvents LaCardNo8 As System.Windows.Forms.TextBox
+    Friend WithEvents LaCardNo7 As System.Windows.Forms.TextBox
+    Friend WithEvents LaCardNo6 As System.Windows.Forms.TextBox
+    Friend WithEvents LaCardNo5 As System.Windows.Forms.TextBox
+    Friend WithEvents LaCardNo4 As System.Windows.Forms.TextBox
+    Friend WithEvents LaCardNo3 As System.Windows.Forms.TextBox
+    Friend WithEvents LaCardNo2 As System.Windows.Forms.TextBox
+    Friend WithEvents LaCardNo1 As System.Windows.Forms.TextBox
+    Friend WithEvents RBEditByCardNo As System.Windows.Forms.RadioButton
+    Friend WithEvents RBEditBySiteUserCode As System.Windows.Forms.RadioButton
+    Friend WithEvents GBRFID As System.Windows.Forms.GroupBox
+    Friend WithEvents CBEN_RFID As System.Windows.Forms.CheckBox
+    Friend WithEvents GBEditMode As System.Windows.Forms.GroupBox
+    Friend WithEvents LaFormat As System.Windows.Forms.Label
+    Friend WithEvents RB10D As System.Windows.Forms.RadioButton
+    Friend WithEvents RB8D As System.Windows.Forms.RadioButton
+    Friend WithEvents RB10H As System.Windows.Forms.RadioButton
+    Friend WithEvents RB8H As System.Windows.Forms.RadioButton
+End Class
