@@ -47,6 +47,10 @@ Partial Public Class mainForm
                 PBMouseLastX = e.X
                 PBMouseLastY = e.Y
 
+                ' The pressed cell, as MouseMove maps it, so the move that follows at the same
+                ' place does not paint the flipped cell back on.
+                LastPixelWas = (e.X - 5) \ 5 + 128 * ((e.Y - 5) \ 5)
+
 
                 Logo1PixelUpdate(e)
 
