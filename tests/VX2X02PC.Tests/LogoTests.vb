@@ -24,7 +24,7 @@ Public Class LogoTests
         Try
             For Each Column In {5, 6, 5}
                 Mouse(Form, "PictureBox1_MouseDown", Column, 5)
-                Program.CallPrivate(Form, "PictureBox1_MouseMove", Form.PictureBox1, New MouseEventArgs(MouseButtons.Left, 0, 8 + 5 * Column, 8 + 5 * 5, 0))
+                Mouse(Form, "PictureBox1_MouseMove", Column, 5)
                 Mouse(Form, "PictureBox1_MouseUp", Column, 5)
             Next
             Assert.Equal({5 * 128 + 6}, Lit(Form))
