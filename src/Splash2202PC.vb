@@ -28,7 +28,7 @@ Public NotInheritable Class Splash2202PC
         ' From the seventh status on, text up to the first line break is dropped before appending,
         ' so the label stops growing.
         If LaStringQty >= 7 Then
-            LaStatusString = LaStatusString.Substring(LaStatusString.IndexOf(ControlChars.CrLf) + 1, LaStatusString.Length - LaStatusString.IndexOf(ControlChars.CrLf) - 1)
+            LaStatusString = LaStatusString.Substring(LaStatusString.IndexOf(ControlChars.CrLf) + 2, LaStatusString.Length - LaStatusString.IndexOf(ControlChars.CrLf) - 2)
         End If
         Label1.Text = LaStatusString + ControlChars.CrLf + mainForm.fVXSerial.InfoStatus
         LaStatusString1 = mainForm.fVXSerial.InfoStatus
