@@ -388,11 +388,11 @@ Partial Public Class mainForm
                 Select Case System.Windows.Forms.MessageBox.Show(RM.GetString("FileNotSaved", culture), RM.GetString("FenmenexVX2x02", culture), System.Windows.Forms.MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
                     Case DialogResult.Yes
                         SaveProcess()
-
+                        If fVXDatFiles.FlagSaveRequired Then e.Cancel = True
                     Case DialogResult.No
 
                     Case DialogResult.Cancel
-                        ' Cancel stops the close. With Yes or No, the form goes on closing.
+                        ' Cancel stops the close, as does a Yes whose save did not complete.
                         e.Cancel = True
                 End Select
             End If
@@ -488,8 +488,8 @@ Partial Public Class mainForm
         End If
         CheckIndex()
         UpdateView()
-        ' The flag is cleared on every path, including when the dialog is cancelled.
-        fVXDatFiles.FlagSaveRequired = False
+        ' The flag is cleared only when a file was opened successfully.
+        If tempf Then fVXDatFiles.FlagSaveRequired = False
 
     End Sub
     Private Sub checkFileLength()

@@ -24,8 +24,8 @@ Partial Public Class mainForm
             fVXDatFiles.DataFileName = PrevFile
         End If
         UpdateView()
-        ' Cleared on success and failure alike, so opening never leaves a pending save.
-        fVXDatFiles.FlagSaveRequired = False
+        ' Cleared only when the file was opened.
+        If OK Then fVXDatFiles.FlagSaveRequired = False
     End Sub
 
     Private Sub mnuOR2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOR2.Click

@@ -180,10 +180,8 @@ Public Class FileTests
     End Sub
 
     <Fact>
-    Public Sub ExitWithYesAsksOnceSavesAndCloses()
+    Public Sub ExitWithYesSavesAndClosesOrStaysWhenSaveAsIsCancelled()
         Dim FileName = Dat("exit.dat", New Dictionary(Of Integer, String))
-        CallPrivate(Form, "OpenRecent", FileName)
-        Form.TBName0.Text = "SAVED ON EXIT"
         ' The test's own handler runs after the program's: it notes whether the window would close
         ' and keeps it open for the other tests.
         Dim WouldClose As Boolean
@@ -193,6 +191,12 @@ Public Class FileTests
                                                   End Sub
         AddHandler Form.FormClosing, KeepOpen
         Try
+            ' With no file name yet, Yes opens Save As, and cancelling it keeps the window.
+            Form.TBName0.Text = "SAVED ON EXIT"
+            Assert.Equal(2, Run(Form.ExitToolStripMenuItem, "Yes", "Cancel"))
+            Assert.False(WouldClose)
+            CallPrivate(Form, "OpenRecent", FileName)
+            Form.TBName0.Text = "SAVED ON EXIT"
             Assert.Equal(1, Run(Form.ExitToolStripMenuItem, "Yes"))
         Finally
             RemoveHandler Form.FormClosing, KeepOpen
