@@ -191,7 +191,7 @@ Partial Public Class mainForm
                     End If
 
                     For x = 24 To 29
-                        If SerialData.Item(x) > &H39 Then
+                        If SerialData.Item(x) > &H9 Then
                             TempStr = TempStr & " "
                         Else
                             TempStr = TempStr & SerialData.Item(x).ToString
@@ -205,9 +205,9 @@ Partial Public Class mainForm
                         End If
                     Next
                     ' The kept tail starts at column 36, so the new prefix must be exactly 36
-                    ' characters: 3 index + 6 + 3 + 2 + 6 + 16 name = 36. That holds only while
-                    ' bytes 24 to 29 are each 0 to 9, because a byte from 10 up to &H39 prints two
-                    ' digits.
+                    ' characters: 3 index + 6 + 3 + 2 + 6 + 16 name = 36. That holds because
+                    ' bytes 24 to 29 each fill one column: 0 to 9 print as their digit and larger
+                    ' bytes as a space.
                     StrValue = fVXDatFiles.GetSubStringToEnd(i - 1, 36)
                     fVXDatFiles.UpdateListLine(TempStr & StrValue, i - 1)
                 ' Blocks 1000 to 1007 and 1011 to 1023 fall to Case Else and only advance the

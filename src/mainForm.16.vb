@@ -231,7 +231,7 @@ Partial Public Class mainForm
                     'CID PAGE BUTTON PHONE CD IR# UNIT
                     'FF  FF   FF     FF X6
                     For pageCheck = 24 To 29
-                        If tempBytes(pageCheck) > Asc("9") Then
+                        If tempBytes(pageCheck) > 9 Then
                             temp += " "
                         Else
                             temp += tempBytes(pageCheck).ToString
