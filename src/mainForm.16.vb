@@ -277,7 +277,7 @@ Partial Public Class mainForm
                     ' existing line of 42 or more characters, and shorter lines get spaces instead.
                     tempString = fVXDatFiles(index \ 2 - 1)
                     If tempString.Length < 42 Then
-                        tempString2 = Space(56 - tempString.Length)
+                        tempString2 = Space(56 - temp.Length)
                     Else
                         tempString2 = fVXDatFiles.GetSubStringToEnd(index \ 2 - 1, 40)
                     End If
