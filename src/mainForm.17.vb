@@ -57,7 +57,7 @@ Partial Public Class mainForm
                     If theBitArray(15) Then tempInt += 32768
                     ' The shown step count is one more than the stored value, so a stored 300 is
                     ' written as 301.
-                    If tempInt < 65635 Then tempInt += 1
+                    If tempInt < 65535 Then tempInt += 1
                     fVXDatFiles.UpdateListLine(tempInt.ToString(), 1060) 'nuber of steps open door
                     fVXDatFiles.UpdateListLine(tempBytes(28).ToString(), 1062) 'nuber of steps to message
                     fVXDatFiles.UpdateListLine(tempBytes(29).ToString(), 1061) 'nuber of steps to arm camera
