@@ -256,9 +256,8 @@ Partial Public Class mainForm
             Buffer(2) = MemLocation(1)
             'TimeUp
             TextString = fVXDatFiles(1049)
-            ' CInt has no IsNumeric guard here, so an empty or non-numeric entry throws instead of
-            ' falling back to 0 as the floor fields do.
-            LUTHex = BitConverter.GetBytes(CInt(TextString))
+            ' An empty or non-numeric entry falls back to 0, as the floor fields do.
+            LUTHex = BitConverter.GetBytes(If(IsNumeric(TextString), CInt(TextString), 0))
 
             If LUTHex.Count > 1 Then
                 ' Look-up table words go out low byte first, the reverse of the floor times: 300
@@ -270,7 +269,7 @@ Partial Public Class mainForm
                 Buffer(4) = &H0
             End If
             TextString = fVXDatFiles(1050)
-            LUTHex = BitConverter.GetBytes(CInt(TextString))
+            LUTHex = BitConverter.GetBytes(If(IsNumeric(TextString), CInt(TextString), 0))
             If LUTHex.Count > 1 Then
                 Buffer(5) = LUTHex(0)
                 Buffer(6) = LUTHex(1)
@@ -280,7 +279,7 @@ Partial Public Class mainForm
             End If
             'Expansion
             TextString = fVXDatFiles(1051)
-            LUTHex = BitConverter.GetBytes(CInt(TextString))
+            LUTHex = BitConverter.GetBytes(If(IsNumeric(TextString), CInt(TextString), 0))
 
             If LUTHex.Count > 1 Then
                 Buffer(7) = LUTHex(0)
@@ -291,7 +290,7 @@ Partial Public Class mainForm
             End If
 
             TextString = fVXDatFiles(1052)
-            LUTHex = BitConverter.GetBytes(CInt(TextString))
+            LUTHex = BitConverter.GetBytes(If(IsNumeric(TextString), CInt(TextString), 0))
 
             If LUTHex.Count > 1 Then
                 Buffer(9) = LUTHex(0)
@@ -302,7 +301,7 @@ Partial Public Class mainForm
             End If
             'TimeOpen
             TextString = fVXDatFiles(1053)
-            LUTHex = BitConverter.GetBytes(CInt(TextString))
+            LUTHex = BitConverter.GetBytes(If(IsNumeric(TextString), CInt(TextString), 0))
 
             If LUTHex.Count > 1 Then
                 Buffer(11) = LUTHex(0)
@@ -313,7 +312,7 @@ Partial Public Class mainForm
             End If
             'TimeHold
             TextString = fVXDatFiles(1054)
-            LUTHex = BitConverter.GetBytes(CInt(TextString))
+            LUTHex = BitConverter.GetBytes(If(IsNumeric(TextString), CInt(TextString), 0))
 
             If LUTHex.Count > 1 Then
                 Buffer(13) = LUTHex(0)
@@ -324,7 +323,7 @@ Partial Public Class mainForm
             End If
             'TimeClose
             TextString = fVXDatFiles(1055)
-            LUTHex = BitConverter.GetBytes(CInt(TextString))
+            LUTHex = BitConverter.GetBytes(If(IsNumeric(TextString), CInt(TextString), 0))
 
             If LUTHex.Count > 1 Then
                 Buffer(15) = LUTHex(0)
@@ -335,7 +334,7 @@ Partial Public Class mainForm
             End If
             'TimeHall
             TextString = fVXDatFiles(1056)
-            LUTHex = BitConverter.GetBytes(CInt(TextString))
+            LUTHex = BitConverter.GetBytes(If(IsNumeric(TextString), CInt(TextString), 0))
 
             If LUTHex.Count > 1 Then
                 Buffer(17) = LUTHex(0)
@@ -355,7 +354,7 @@ Partial Public Class mainForm
                 TextString = RM.GetString("UploadingLiftFailed", culture)
                 TextString = TextString.Replace("xxxx", Counter.ToString)
                 MessageBox.Show(TextString)
-                Exit For
+                GoTo UploadDone
             End If
         Next
         'Upload Time floor
@@ -495,6 +494,7 @@ Partial Public Class mainForm
 
         Next
 
+UploadDone:
         ToolStripProgressBar1.Value = 0
         fVXSerial.InfoStatus = ""
         ToolStripStatusLabel1.Text = ""
