@@ -155,11 +155,15 @@ Partial Public Class mainForm
                         buffer1.Add(255)
                     End Try
                     txt = Trim(Mid(line, 13, 2)) 'BLOCK
-                    ' An empty block number is sent as block 1.
+                    ' An empty or unreadable block number is sent as block 1.
                     If txt = "" Then
                         buffer1.Add(1)
                     Else
-                        buffer1.Add(CInt(txt))
+                        Try
+                            buffer1.Add(CInt(txt))
+                        Catch ex As Exception
+                            buffer1.Add(1)
+                        End Try
                     End If
                     txt = Mid(line, 15, 6) 'TYPE
                     For f = 1 To 6
@@ -377,6 +381,7 @@ Partial Public Class mainForm
                 ' A short gap between packets.
                 System.Threading.Thread.Sleep(20)
                 'Terminate operation is transfer was not successful
+                If PanelReady = False Then Exit For
             Next
 
             ' A failed block aborts the whole upload and reports its number; no later blocks are
