@@ -431,6 +431,7 @@ Partial Public Class mainForm
                         Thread.Sleep(1000)
                     End If
                 Next
+                If Not PasswordCorrect Then Exit For
                 'CHECK PASSWORD CODE
                 Thread.Sleep(10)
             Next
