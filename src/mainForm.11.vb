@@ -458,9 +458,9 @@ Partial Public Class mainForm
         'convert entry to byte values
         For i = 1 To Me.MasterCode.Length
             ' Each character is converted to its numeric value, not its character code, so "7"
-            ' becomes 7. The code must be at most six digits: a non-digit or a seventh character
-            ' throws here.
-            TempMasterArray(i - 1) = Mid(Me.MasterCode, i, 1)
+            ' becomes 7, and a non-digit is sent as 255. The code must be at most six characters:
+            ' a seventh throws here.
+            TempMasterArray(i - 1) = If(Mid(Me.MasterCode, i, 1) Like "[0-9]", Mid(Me.MasterCode, i, 1), 255)
         Next
 
         If Me.MasterCode.Length < 6 Then

@@ -295,7 +295,7 @@ Partial Public Class mainForm
                     For j = 1 To tempStr.Length
                         ' Digits are sent as their values 0 to 9, and unused code positions are
                         ' padded with 255.
-                        If CInt(Mid(tempStr, j, 1)) < 0 Or CInt(Mid(tempStr, j, 1)) > 9 Then
+                        If Not (Mid(tempStr, j, 1) Like "[0-9]") Then
                             CommandList.Add(255)
                         Else
                             CommandList.Add(CInt(Mid(tempStr, j, 1)))
@@ -346,7 +346,7 @@ Partial Public Class mainForm
                     tempStr = Trim(fVXDatFiles(1014))
 
                     For j = 1 To tempStr.Length
-                        If CInt(Mid(tempStr, j, 1)) < 0 Or CInt(Mid(tempStr, j, 1)) > 9 Then
+                        If Not (Mid(tempStr, j, 1) Like "[0-9]") Then
                             CommandList.Add(255)
                         Else
                             CommandList.Add(CInt(Mid(tempStr, j, 1)))

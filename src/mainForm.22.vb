@@ -98,7 +98,7 @@ Partial Public Class mainForm
                     'Password
                     BlockNumberString = Trim(fVXDatFiles(1009))
                     For i = 1 To BlockNumberString.Length
-                        If (CInt(Mid(BlockNumberString, i, 1)) < 0) Or (CInt(Mid(BlockNumberString, i, 1)) > 9) Then
+                        If Not (Mid(BlockNumberString, i, 1) Like "[0-9]") Then
                             datLaout.Add(&HFF)
                         Else
                             datLaout.Add(CInt(Mid(BlockNumberString, i, 1)))
@@ -161,7 +161,7 @@ Partial Public Class mainForm
 
                     BlockNumberString = Trim(fVXDatFiles(1014))
                     For i = 1 To BlockNumberString.Length
-                        If (CInt(Mid(BlockNumberString, i, 1)) < 0) Or (CInt(Mid(BlockNumberString, i, 1)) > 9) Then
+                        If Not (Mid(BlockNumberString, i, 1) Like "[0-9]") Then
                             datLaout.Add(&HFF)
                         Else
                             datLaout.Add(CInt(Mid(BlockNumberString, i, 1)))

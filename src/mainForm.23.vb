@@ -98,7 +98,7 @@ Partial Public Class mainForm
                     ' Each digit is stored as its value, not its character code, starting at byte
                     ' 24.
                     For LoopBit = 1 To TempString.Length
-                        If CInt(Mid(TempString, LoopBit, 1)) < 0 Or CInt(Mid(TempString, LoopBit, 1)) > 9 Then
+                        If Not (Mid(TempString, LoopBit, 1) Like "[0-9]") Then
                             SendBytes(LoopBit + 23) = &HFF
                         Else
                             SendBytes(LoopBit + 23) = CInt(Mid(TempString, LoopBit, 1))

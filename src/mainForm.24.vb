@@ -90,7 +90,7 @@ Partial Public Class mainForm
                     datBinData(0, 23) = &HFF
                     datCurrentLine = Trim(fVXDatFiles(1014))
                     For b = 1 To datCurrentLine.Length
-                        If CInt(Mid(datCurrentLine, b, 1)) < 0 Or CInt(Mid(datCurrentLine, b, 1)) > 9 Then
+                        If Not (Mid(datCurrentLine, b, 1) Like "[0-9]") Then
                             datBinData(0, b + 23) = &HFF
                         Else
                             datBinData(0, b + 23) = CInt(Mid(datCurrentLine, b, 1))
@@ -206,7 +206,11 @@ Partial Public Class mainForm
                     If TempString = "" Then
                         datBinData(i, 23) = &H1
                     Else
-                        datBinData(i, 23) = CInt(TempString)
+                        Try
+                            datBinData(i, 23) = CInt(TempString)
+                        Catch ex As Exception
+                            datBinData(i, 23) = &HFF
+                        End Try
                     End If
 
                     'generate unused data

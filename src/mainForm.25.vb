@@ -93,7 +93,7 @@ Partial Public Class mainForm
                     'TOT Delay
                     Line = Trim(fVXDatFiles(1014))
                     For I = 1 To Line.Length
-                        If CInt(Mid(Line, I, 1)) < 0 Or CInt(Mid(Line, I, 1)) > 9 Then
+                        If Not (Mid(Line, I, 1) Like "[0-9]") Then
                             BuffOut.Add(&HFF)
                         Else
                             BuffOut.Add(CInt(Mid(Line, I, 1)))

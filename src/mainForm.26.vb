@@ -148,7 +148,7 @@ Partial Public Class mainForm
 
                     tempstring = Trim(fVXDatFiles(1014)) 'NULEC
                     For ho = 1 To tempstring.Length
-                        If CInt(Mid(tempstring, ho, 1)) < 0 Or CInt(Mid(tempstring, ho, 1)) > 9 Then
+                        If Not (Mid(tempstring, ho, 1) Like "[0-9]") Then
                             userbuffer.Add(255)
                         Else
                             userbuffer.Add(CInt(Mid(tempstring, ho, 1)))

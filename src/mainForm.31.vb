@@ -250,7 +250,7 @@ Partial Public Class mainForm
                     tempBytes.Clear()
                     TempStr = Trim(fVXDatFiles(1009))
                     For index1 As Integer = 1 To TempStr.Length
-                        If (CInt(Mid(TempStr, index1, 1)) < 0) Or (CInt(Mid(TempStr, index1, 1)) > 9) Then
+                        If Not (Mid(TempStr, index1, 1) Like "[0-9]") Then
                             tempBytes.Add(255)                  ' Telephone Code
                         Else
                             tempBytes.Add(CInt(Mid(TempStr, index1, 1)))                  ' Telephone Code
@@ -325,7 +325,7 @@ Partial Public Class mainForm
 
                     TempStr = Trim(fVXDatFiles(1014))
                     For index1 As Integer = 1 To TempStr.Length
-                        If (CInt(Mid(TempStr, index1, 1)) < 0) Or (CInt(Mid(TempStr, index1, 1)) > 9) Then
+                        If Not (Mid(TempStr, index1, 1) Like "[0-9]") Then
                             tempBytes.Add(255)                  ' Telephone Code
                         Else
                             tempBytes.Add(CInt(Mid(TempStr, index1, 1)))                  ' Telephone Code

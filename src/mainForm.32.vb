@@ -52,7 +52,7 @@ Partial Public Class mainForm
                         End If
                         DataString = Trim(fVXDatFiles(1009))
                         For j = 1 To DataString.Length
-                            If CType(Mid(DataString, j, 1), Integer) < 0 Or CType(Mid(DataString, j, 1), Integer) > 9 Then
+                            If Not (Mid(DataString, j, 1) Like "[0-9]") Then
                                 TXLineData.Add(255)
                             Else
                                 TXLineData.Add(CType(Mid(DataString, j, 1), Integer))
@@ -102,7 +102,7 @@ Partial Public Class mainForm
                         TXLineData.Add(Test)
                         DataString = Trim(fVXDatFiles(1014))
                         For j = 1 To DataString.Length
-                            If CType(Mid(DataString, j, 1), Integer) < 0 Or CType(Mid(DataString, j, 1), Integer) > 9 Then
+                            If Not (Mid(DataString, j, 1) Like "[0-9]") Then
                                 TXLineData.Add(255)
                             Else
                                 TXLineData.Add(CType(Mid(DataString, j, 1), Integer))

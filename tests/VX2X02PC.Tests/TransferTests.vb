@@ -285,6 +285,17 @@ Public Class TransferTests
     End Sub
 
     <Fact>
+    Public Sub AStarInThe4384MasterCodeIsUploadedAsABlank()
+        Using Panel As New PanelStandIn("4384")
+            Prepare(F.mnu4384, Lines({}, "1014", "12*456"))
+            Run(F.UploadAllToolStripMenuItem)
+            Clear()
+            Assert.Empty(Run(F.mnuDownloadAll))
+            AssertShows(Lines({}, "1014", "12 456"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub WrongMasterCodeShowsTheErrorAndSendsNothing()
         Using Panel As New PanelStandIn("2202", "--refuse-master-code")
             Dim Erased As Byte() = File.ReadAllBytes(Panel.MemoryFile)
