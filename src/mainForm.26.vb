@@ -501,6 +501,11 @@ Partial Public Class mainForm
         GotMasterCode = CheckMasterCode(MasterCode)
         'if master code exit
         If GotMasterCode Then
+            EnableButtons()
+            If UploadType = "BLOCK" Then
+                OpenRecent(BlockName)
+                UpdateView()
+            End If
             Exit Sub
         End If
 

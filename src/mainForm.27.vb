@@ -44,6 +44,7 @@ Partial Public Class mainForm
         ' A True result stops the upload before the timer is disabled or anything is sent.
         MasterMode = CheckMasterCode(response)
         If MasterMode = True Then
+            If UploadType = "BLOCK" Then OpenRecent(filename)
             Exit Sub
         End If
 

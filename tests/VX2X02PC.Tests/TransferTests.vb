@@ -306,6 +306,18 @@ Public Class TransferTests
     End Sub
 
     <Fact>
+    Public Sub WrongMasterCodeOnABlockUploadTo4212LeavesTheWholeFileInTheWindow()
+        Using Panel As New PanelStandIn("4212", "--refuse-master-code")
+            Prepare(F.mnu4212, Lines(Residents))
+            Data.DataFileName = Path.Combine(Path.GetTempPath(), "vx2x02pc-block-" & Process.GetCurrentProcess().Id & ".dat")
+            F.ToolStripBlockNumber.SelectedIndex = 4
+            Assert.Equal({F.RM.GetString("MasterCodeIncorrect", F.culture)}, Run(F.UploadToolStripMenuItem1))
+            AssertShows(Lines(Residents))
+            File.Delete(Data.DataFileName)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub DownloadEndingInAShortBlockShowsTheDownloadError()
         ' A panel of 254 users sends 256 blocks where a 5.0 to 5.6 panel sends 1024.
         Using Panel As New PanelStandIn("2200-254")
