@@ -303,8 +303,8 @@ Partial Public Class mainForm
                         Exit For
                     End If
                 Catch ex As Exception
-                    ' A port error ends the stage without changing ReceivedAck, so it keeps the
-                    ' value left by the previous word.
+                    ' A port error ends the stage and marks it as failed.
+                    ReceivedAck = False
                     MsgBox(RM.GetString("ComLost", culture))
                     fVXSerial.OnlineStatus = False
                     Exit Sub
@@ -405,10 +405,9 @@ Partial Public Class mainForm
                         ProxArray(1) = &H20
                     End If
                 Else
-                    If Trim(Mid(tempstr3, 5, 3)) <> "" Then
+                    If IsNumeric(Trim(Mid(tempstr3, 5, 3))) Then
                         ' The apartment goes high byte first into slots 0 and 1, e.g. "300" =
-                        ' 0x012C gives 0x01, 0x2C. The field must be numeric, or CInt throws
-                        ' outside the retry Try.
+                        ' 0x012C gives 0x01, 0x2C. A non-numeric field is sent as apartment 0.
                         TempApt = BitConverter.GetBytes(CInt(Trim(Mid(tempstr3, 5, 3)))) 'get apartment number from first 3 digits of programming Code.
                         ProxArray(1) = TempApt(0)
                         If Mid(tempstr3, 24, 1) = "1" Then
@@ -531,6 +530,7 @@ Partial Public Class mainForm
                 Catch ex As Exception
                     MsgBox(RM.GetString("ComLost", culture))
                     fVXSerial.OnlineStatus = False
+                    ReceivedAck = False
                     Exit Sub
 
                 End Try

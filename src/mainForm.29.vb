@@ -309,6 +309,7 @@ Partial Public Class mainForm
                     ' The progress bar is left where it stopped.
                     MsgBox(RM.GetString("ComLost", culture))
                     fVXSerial.OnlineStatus = False
+                    ReceivedAck = False
                     Exit Sub
                 End Try
 

@@ -559,6 +559,7 @@ Partial Public Class mainForm
                     ' progress bar and status text are left as they are.
                     MsgBox(RM.GetString("ComLost", culture))
                     fVXSerial.OnlineStatus = False
+                    ReceivedAck = False
                     Exit Sub
                 End Try
             Next

@@ -680,6 +680,7 @@ Partial Public Class mainForm
                     ' leaving the progress bar and status label as they were.
                     MsgBox(RM.GetString("ComLost", culture))
                     fVXSerial.OnlineStatus = False
+                    ReceivedAck = False
                     Exit Sub
                 End Try
             Next
