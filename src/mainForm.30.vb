@@ -107,7 +107,7 @@ Partial Public Class mainForm
                     ' 255.
                     i = Trim(fVXDatFiles(1035))
                     For x = 1 To i.Length
-                        If (CInt(Mid(i, x, 1)) < 0) Or (CInt(Mid(i, x, 1)) > 9) Then
+                        If Not (Mid(i, x, 1) Like "[0-9]") Then
                             tempBytes.Add(255) ' prefix
                         Else
                             tempBytes.Add(CInt(Mid(i, x, 1))) ' prefix
@@ -226,7 +226,7 @@ Partial Public Class mainForm
 
                     i = Trim(fVXDatFiles(1014))  ' Call Back Number
                     For x = 1 To i.Length
-                        If (CInt(Mid(i, x, 1)) < 0) Or (CInt(Mid(i, x, 1)) > 9) Then
+                        If Not (Mid(i, x, 1) Like "[0-9]") Then
                             tempBytes.Add(255) ' prefix
                         Else
                             tempBytes.Add(CInt(Mid(i, x, 1))) ' prefix
