@@ -108,7 +108,11 @@ Partial Public Class mainForm
 
                     TempStr = Trim(fVXDatFiles(1019))
                     If IsNumeric(TempStr) Then
-                        tempBytes.Add(CInt(TempStr))                  ' Monitor Delay Time
+                        If CInt(TempStr) < 256 Then
+                            tempBytes.Add(CInt(TempStr))                  ' Monitor Delay Time
+                        Else
+                            tempBytes.Add(45)                  ' Monitor Delay Time
+                        End If
                     Else
                         tempBytes.Add(45)                  ' Monitor Delay Time
                     End If
@@ -203,7 +207,7 @@ Partial Public Class mainForm
 
                     TempStr = Trim(fVXDatFiles(1035))
                     For index1 As Integer = 1 To TempStr.Length
-                        If (CInt(Mid(TempStr, index1, 1)) < 0) Or (CInt(Mid(TempStr, index1, 1)) > 9) Then
+                        If Not (Mid(TempStr, index1, 1) Like "[0-9]") Then
                             tempBytes.Add(255)                  ' Telephone Code
                         Else
                             tempBytes.Add(CInt(Mid(TempStr, index1, 1)))                  ' Telephone Code
@@ -399,7 +403,7 @@ Partial Public Class mainForm
                         End If
 
                         For index1 As Integer = 1 To 6
-                            If Mid(NextWord, index1, 1) = " " Then              ' if blank then enter 255 for a blank
+                            If Mid(NextWord, index1, 1) = " " OrElse Asc(Mid$(NextWord, index1, 1)) < 48 Then              ' if blank then enter 255 for a blank
                                 tempBytes.Add(255)
                             Else
                                 If Asc(Mid$(NextWord, index1, 1)) > 57 Then      ' if letter
@@ -443,6 +447,8 @@ Partial Public Class mainForm
                         For index1 As Integer = 1 To 6
                             If Mid$(NextWord, index1, 1) = " " Then              ' if blank then enter 255 for a blank
                                 tempBytes.Add(255)
+                            ElseIf Asc(Mid$(NextWord, index1, 1)) > 57 Then      ' if letter
+                                tempBytes.Add(CByte(Asc(Mid$(NextWord, index1, 1).ToUpper) - 48))
                             Else
                                 tempBytes.Add(CByte(Mid$(NextWord, index1, 1)))             ' otherwise store the character
                             End If
