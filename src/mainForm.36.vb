@@ -337,6 +337,10 @@ Partial Public Class mainForm
 				ToolStripMenuItem115200.Enabled = True
 			Catch ex As Exception
 				MsgBox(RM.GetString("UnableToOpenPort", culture))
+				fVXSerial.OnlineStatus = False
+				ToolStripStatusLabel.Visible = True
+				DownloadToolStripMenuItem.Enabled = False
+				UploadToolStripMenuItem.Enabled = False
 				' Unchecking keeps the menu tick consistent with the port actually failing to
 				' open, so the next click retries the manual connection.
 				mnuManuallyConnect.Checked = False
@@ -349,6 +353,7 @@ Partial Public Class mainForm
 				Exit Sub
 			End Try
 		Else
+			VXSerialPort.Close()
 			fVXSerial.OnlineStatus = False
 			ToolStripStatusLabel.Visible = True
 			DownloadToolStripMenuItem.Enabled = False

@@ -30,8 +30,16 @@ Public Class CommsTests
             Next
             Assert.True(CallPrivate(F, "SendWake", "?"))
             F.mnuManuallyConnect.PerformClick()
-            Assert.False(F.fVXSerial.OnlineStatus)
+            Assert.False(F.fVXSerial.OnlineStatus Or F.VXSerialPort.IsOpen)
             Assert.DoesNotContain(True, BaudItems().Select(Function(Baud) Baud.Enabled))
+            ' Found by Check connection, then a manual connect to a port that is not there.
+            F.mnuCheckConnection.PerformClick()
+            F.mnuPortList.Text = "/dev/ttyUSB-none"
+            Using Answers As New MessageAnswers(DialogResult.OK)
+                F.mnuManuallyConnect.PerformClick()
+                Assert.Equal({Text("UnableToOpenPort")}, Answers.Texts)
+            End Using
+            Assert.False(F.fVXSerial.OnlineStatus Or F.UploadToolStripMenuItem.Enabled)
         End Using
     End Sub
 
