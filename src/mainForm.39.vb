@@ -349,6 +349,8 @@ Partial Public Class mainForm
         Next
 
         If worked = False Then
+            fVXSerial.SetSerialPort("ResetReceive")
+            Me.Cursor = Cursors.Default
             MsgBox(RM.GetString("DownloadErrorQ", culture))
             EnableButtons()
             Exit Sub
@@ -485,6 +487,10 @@ Partial Public Class mainForm
 
         Me.Cursor = Cursors.Default
 
+        If tmpSendWorked = False Then
+            MessageBox.Show(RM.GetString("ErrorDeviceTimeDate", culture))
+        End If
+
     End Sub
 
     ''' <summary>
@@ -517,6 +523,8 @@ Partial Public Class mainForm
         Next
 
         If worked = False Then
+            fVXSerial.SetSerialPort("ResetReceive")
+            Me.Cursor = Cursors.Default
             MsgBox(RM.GetString("DownloadErrorQ", culture))
             EnableButtons()
             Exit Sub
@@ -581,6 +589,7 @@ Partial Public Class mainForm
         ' At least 8 bytes are needed, because bytes 2 to 7 hold seconds, minutes, hours, day,
         ' month and year.
         If RXChars.Count < 8 Then
+            fVXSerial.SetSerialPort("ResetReceive")
             Me.Cursor = Cursors.Default
             MessageBox.Show(RM.GetString("ErrorDeviceTimeDate", culture))
         Else

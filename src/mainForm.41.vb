@@ -64,6 +64,8 @@ Partial Public Class mainForm
         Next
 
         If (InitOK = False) Then
+            fVXSerial.SetSerialPort("ResetReceive")
+            Me.Cursor = Cursors.Default
             MsgBox(RM.GetString("DownloadErrorQ", culture))
             EnableButtons()
             Exit Sub
@@ -144,6 +146,7 @@ Partial Public Class mainForm
         ' Every serial failure ends up here, because the catch above swallows it and leaves inList
         ' short.
         If (inList.Count < 5) Then
+            fVXSerial.SetSerialPort("ResetReceive")
             Me.Cursor = Cursors.Default
             MessageBox.Show(RM.GetString("ErrorDeviceTrade", culture))
             Exit Sub
@@ -231,6 +234,8 @@ Partial Public Class mainForm
         Next
 
         If (InitOK = False) Then
+            fVXSerial.SetSerialPort("ResetReceive")
+            Me.Cursor = Cursors.Default
             MsgBox(RM.GetString("DownloadErrorQ", culture))
             EnableButtons()
             Exit Sub
@@ -300,6 +305,7 @@ Partial Public Class mainForm
         End Try
 
         If (inList.Count < 5) Then
+            fVXSerial.SetSerialPort("ResetReceive")
             Me.Cursor = Cursors.Default
             MessageBox.Show(RM.GetString("ErrorDeviceTrade", culture))
             Exit Sub
