@@ -12,18 +12,21 @@ Partial Public Class mainForm
         Try
             'Check the current software level
             Dim request As System.Net.HttpWebRequest = DirectCast(System.Net.WebRequest.Create("http://upgrade.example/LatestSoftware/2X02PC/version.txt"), System.Net.HttpWebRequest)
-            Dim response As System.Net.HttpWebResponse = DirectCast(request.GetResponse(), System.Net.HttpWebResponse)
-            Dim reader As StreamReader = New StreamReader(response.GetResponseStream())
-            Dim onlineFileVersion As String = reader.ReadToEnd()
-            ' The two versions are compared as text, character by character, so the online file
-            ' must hold the version in the same format as ProductVersion.
+            Dim onlineFileVersion As String
+            Using response As System.Net.HttpWebResponse = DirectCast(request.GetResponse(), System.Net.HttpWebResponse)
+                Using reader As StreamReader = New StreamReader(response.GetResponseStream())
+                    onlineFileVersion = reader.ReadToEnd()
+                End Using
+            End Using
+            ' The two versions are compared as version numbers, part by part, so the online file
+            ' must hold the version in the same numeric format as ProductVersion.
             Dim localVersion As String = Application.ProductVersion()
 
             'Set the software update flag to false
             softwareUpdateEnd = False
 
             'Compare the online and local versions
-            If onlineFileVersion > localVersion Then
+            If New Version(onlineFileVersion.Trim()) > New Version(localVersion) Then
                 Select Case MessageBox.Show(RM.GetString("NewVersion", culture), RM.GetString("FenmenexVX2x02", culture),
                         MessageBoxButtons.YesNo, MessageBoxIcon.Question)
 
