@@ -344,6 +344,7 @@ Partial Public Class mainForm
         fVXSerial.SetSerialPort("LocalReceive")
         RetVar = CheckMasterCode(MPstrBuf)
         If RetVar Then
+            EnableButtons()
             Exit Sub
         End If
 
@@ -394,6 +395,8 @@ Partial Public Class mainForm
         If RetVar = False Then
             MsgBox(RM.GetString("DownloadErrorQ", culture))
             EnableButtons()
+            fVXSerial.SetSerialPort("ResetReceive")
+            Me.Cursor = Cursors.Default
             Exit Sub
         End If
 
@@ -507,6 +510,7 @@ Partial Public Class mainForm
             End If
 
         Next TMPLoopVar3
+        If Not Success Then MsgBox(RM.GetString("DownloadErrorQ", culture))
         ' Two seconds pass before receive handling is reset, whatever the outcome.
         TMPVar1 = 2000.0
         stp.Restart()
@@ -543,6 +547,8 @@ Partial Public Class mainForm
         If RetVar = False Then
             MsgBox(RM.GetString("DownloadErrorQ", culture))
             EnableButtons()
+            fVXSerial.SetSerialPort("ResetReceive")
+            Me.Cursor = Cursors.Default
             Exit Sub
         End If
 
@@ -645,6 +651,7 @@ Partial Public Class mainForm
             End If
 
         Next TMPLoopVar3
+        If Not Success Then MsgBox(RM.GetString("DownloadErrorQ", culture))
         TMPVar1 = 2000.0
         stp.Restart()
         While stp.ElapsedMilliseconds < TMPVar1
