@@ -386,11 +386,10 @@ Partial Public Class mainForm
         CBMasterSlave4212.Items.Add(RM.GetString("Slave", culture))
 
         CBMasterSlave4283.Items.Clear()
-        ' This reads the CST2210 tick as it stood before this call, because the model ticks are
-        ' cleared and set again only at the end of this method. Moving that block above here would
-        ' make the list follow the newly loaded model. With CST2210 ticked, Master is index 1;
+        ' This follows the model held in settings slot 20, the same value that sets the model
+        ' ticks at the end of this method. With a CST2210 model, Master is index 1;
         ' otherwise it is index 0.
-        If mnuCST2210.Checked Then
+        If Trim(fVXSettings(20)) = "CST2210" OrElse Trim(fVXSettings(20)) = "CST2210_500" OrElse Trim(fVXSettings(20)) = "CST2210_998" Then
             CBMasterSlave4283.Items.Add(RM.GetString("None", culture))
             CBMasterSlave4283.Items.Add(RM.GetString("Master", culture))
             CBMasterSlave4283.Items.Add(RM.GetString("Slave", culture))
@@ -441,9 +440,9 @@ Partial Public Class mainForm
         CBCallingMode.Items.Clear()
         CBCallingMode.Items.Add(RM.GetString("ByAddress", culture))
         CBCallingMode.Items.Add(RM.GetString("ByAptNo", culture))
-        ' The third option exists only when CST2310 was ticked before this call, for the same
-        ' ordering reason as CBMasterSlave4283. On other models an index of 2 is out of range.
-        If mnuCST2310.Checked Then
+        ' The third option exists only when settings slot 20 holds CST2310, as with
+        ' CBMasterSlave4283. On other models an index of 2 is out of range.
+        If Trim(fVXSettings(20)) = "CST2310" Then
             CBCallingMode.Items.Add(RM.GetString("ByNameorAptNo", culture))
         End If
 
