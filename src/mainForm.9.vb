@@ -29,8 +29,8 @@ Partial Public Class mainForm
             If fileOK = True Then fVXSerial.InfoStatus = fVXDatFiles.DataFileName & " " & RM.GetString("CreatedOK", culture) Else fVXSerial.InfoStatus = RM.GetString("NoCreate1", culture) : fVXDatFiles.DataFileName = tstring
         End If
         UpdateView()
-        ' This runs even when the dialog is cancelled.
-        fVXDatFiles.FlagSaveRequired = False    'data is same as whats in file
+        ' This runs only when the new file was created.
+        If fileOK = True Then fVXDatFiles.FlagSaveRequired = False    'data is same as whats in file
     End Sub
 
     Private Sub PopulateListWithDefaults()
