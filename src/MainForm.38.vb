@@ -14,7 +14,7 @@ Partial Public Class mainForm
         Dim f As New MasterCode(RM, culture, MasterCode, firmwareVersion, PanelType)
         Dim USBok As Boolean = False
         Dim commandbyte As String = ""
-        Dim masterCodeOK, SendCRCok As Boolean
+        Dim MasterCodeFailed, SendCRCok As Boolean
         Dim sendDataOut As New List(Of Byte)
 
         DisableButtons()
@@ -59,11 +59,11 @@ Partial Public Class mainForm
         ' reply is read here.
         fVXSerial.SetSerialPort("LocalReceive")
 
-        masterCodeOK = CheckMasterCode(commandbyte)
+        MasterCodeFailed = CheckMasterCode(commandbyte)
 
         ' A True result from CheckMasterCode ends the operation. Only False goes on to the
         ' transfer.
-        If masterCodeOK = True Then
+        If MasterCodeFailed = True Then
             EnableButtons()
             Exit Sub
         End If
@@ -102,7 +102,7 @@ Partial Public Class mainForm
         Dim f As New MasterCode(RM, culture, MasterCode, firmwareVersion, PanelType)
         Dim USBok As Boolean = False
         Dim commandbyte As String = ""
-        Dim masterCodeOK, SendCRCok As Boolean
+        Dim MasterCodeFailed, SendCRCok As Boolean
         Dim sendDataOut As New List(Of Byte)
 
         DisableButtons()
@@ -139,9 +139,9 @@ Partial Public Class mainForm
         commandbyte = "l"
         fVXSerial.SetSerialPort("LocalReceive")
 
-        masterCodeOK = CheckMasterCode(commandbyte)
+        MasterCodeFailed = CheckMasterCode(commandbyte)
 
-        If masterCodeOK = True Then
+        If MasterCodeFailed = True Then
             EnableButtons()
             Exit Sub
         End If
@@ -177,7 +177,7 @@ Partial Public Class mainForm
         Dim USBok As Boolean = False
         Dim commandbyte As String = ""
         Dim SendCRCok As Boolean = False
-        Dim masterCodeOK As Boolean
+        Dim MasterCodeFailed As Boolean
         Dim sendDataOut As New List(Of Byte)
 
         Dim apts As String = "ALL"
@@ -218,9 +218,9 @@ Partial Public Class mainForm
         commandbyte = "t"
         fVXSerial.SetSerialPort("LocalReceive")
 
-        masterCodeOK = CheckMasterCode(commandbyte)
+        MasterCodeFailed = CheckMasterCode(commandbyte)
 
-        If masterCodeOK = True Then
+        If MasterCodeFailed = True Then
             EnableButtons()
             Exit Sub
         End If
@@ -459,7 +459,7 @@ Partial Public Class mainForm
         Dim USBok As Boolean = False
         Dim commandbyte As String = ""
 
-        Dim masterCodeok As Boolean
+        Dim MasterCodeFailed As Boolean
         Dim dataOK As Boolean
 
         Dim dataIn As New List(Of Byte)
@@ -506,8 +506,8 @@ Partial Public Class mainForm
         commandbyte = "R"
         fVXSerial.SetSerialPort("LocalReceive")
 
-        masterCodeok = CheckMasterCode(commandbyte)
-        If masterCodeok = True Then
+        MasterCodeFailed = CheckMasterCode(commandbyte)
+        If MasterCodeFailed = True Then
             EnableButtons()
             Exit Sub
         End If
@@ -650,15 +650,15 @@ Partial Public Class mainForm
     ''' </summary>
     Private Sub DownloadCodes()
         Dim commandbyte As String = ""
-        Dim masterCodeok As Boolean
+        Dim MasterCodeFailed As Boolean
         Dim dataIn As New List(Of Byte)
         Dim dataOut(14000) As Byte
 
 
         commandbyte = "d"
         fVXSerial.SetSerialPort("LocalReceive")
-        masterCodeok = CheckMasterCode(commandbyte)
-        If masterCodeok = True Then
+        MasterCodeFailed = CheckMasterCode(commandbyte)
+        If MasterCodeFailed = True Then
             Exit Sub
         End If
 
@@ -773,7 +773,7 @@ Partial Public Class mainForm
     ''' </summary>
     Private Sub DownloadProx()
         Dim commandbyte As String = ""
-        Dim masterCodeok As Boolean
+        Dim MasterCodeFailed As Boolean
 
         Dim dataIn As New List(Of Byte)
         Dim dataOut(16800) As Byte
@@ -781,8 +781,8 @@ Partial Public Class mainForm
 
         commandbyte = "q"
         fVXSerial.SetSerialPort("LocalReceive")
-        masterCodeok = CheckMasterCode(commandbyte)
-        If masterCodeok = True Then
+        MasterCodeFailed = CheckMasterCode(commandbyte)
+        If MasterCodeFailed = True Then
             Exit Sub
         End If
 

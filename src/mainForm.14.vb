@@ -14,21 +14,21 @@ Partial Public Class mainForm
         Dim data2200(19) As Byte
         Dim retCmd As String = ""
         Dim CmdOK As Boolean
-        Dim LoadDefaultIsOk As Boolean
+        Dim MasterCodeFailed As Boolean
         Dim SerialData As New List(Of Byte)
         Dim i As Integer
         Dim TempStr As String = ""
         Dim ByteValue As Byte
         Dim StrValue As String
-        LoadDefaultIsOk = False
+        MasterCodeFailed = False
         CmdOK = False
         retCmd = "R"
         fVXSerial.SetSerialPort("LocalReceive")
         ' A True result ends the download before the timer, progress bar or status text are
         ' changed.
-        LoadDefaultIsOk = CheckMasterCode(retCmd)
+        MasterCodeFailed = CheckMasterCode(retCmd)
 
-        If LoadDefaultIsOk = True Then
+        If MasterCodeFailed = True Then
             Exit Sub
         End If
         serialTimer.Enabled = False
@@ -261,20 +261,20 @@ Partial Public Class mainForm
         Dim data2200(19) As Byte
         Dim retCmd As String = ""
         Dim CmdOK As Boolean
-        Dim LoadDefaultIsOk As Boolean
+        Dim MasterCodeFailed As Boolean
         Dim SerialData As New List(Of Byte)
         Dim i As Integer
         Dim TempStr As String = ""
         Dim ByteValue As Byte
         Dim StrValue As String
 
-        LoadDefaultIsOk = False
+        MasterCodeFailed = False
         CmdOK = False
         retCmd = "R"
         fVXSerial.SetSerialPort("LocalReceive")
-        LoadDefaultIsOk = CheckMasterCode(retCmd)
+        MasterCodeFailed = CheckMasterCode(retCmd)
 
-        If LoadDefaultIsOk = True Then
+        If MasterCodeFailed = True Then
             Exit Sub
         End If
         serialTimer.Enabled = False
@@ -418,20 +418,20 @@ Partial Public Class mainForm
         Dim data2200(19) As Byte
         Dim retCmd As String = ""
         Dim CmdOK As Boolean
-        Dim LoadDefaultIsOk As Boolean
+        Dim MasterCodeFailed As Boolean
         Dim SerialData As New List(Of Byte)
         Dim i As Integer
         Dim TempStr As String = ""
         Dim ByteValue As Byte
         Dim StrValue As String
 
-        LoadDefaultIsOk = False
+        MasterCodeFailed = False
         CmdOK = False
         retCmd = "R"
         fVXSerial.SetSerialPort("LocalReceive")
-        LoadDefaultIsOk = CheckMasterCode(retCmd)
+        MasterCodeFailed = CheckMasterCode(retCmd)
 
-        If LoadDefaultIsOk = True Then
+        If MasterCodeFailed = True Then
             Exit Sub
         End If
         serialTimer.Enabled = False

@@ -10,7 +10,7 @@ Partial Public Class mainForm
         Dim MasterCode() As Byte = New Byte(19) {}
         Dim strMasterCode As String
         Dim Errorfound As Boolean = False
-        Dim DEFAULTBITSSTRING As Boolean
+        Dim MasterCodeFailed As Boolean
         Dim stri As String = ""
         Dim fullstr As String = ""
         Dim Accstr As String = ""
@@ -23,10 +23,10 @@ Partial Public Class mainForm
 
 
         fVXSerial.SetSerialPort("LocalReceive")
-        DEFAULTBITSSTRING = CheckMasterCode(strMasterCode)
+        MasterCodeFailed = CheckMasterCode(strMasterCode)
         ' When CheckMasterCode returns True the download does not start, and the progress bar and
         ' status are left as they were.
-        If DEFAULTBITSSTRING Then
+        If MasterCodeFailed Then
             Exit Sub
         End If
         serialTimer.Enabled = False
@@ -219,7 +219,7 @@ Partial Public Class mainForm
         Dim MasterCode() As Byte = New Byte(19) {}
         Dim strMasterCode As String
         Dim Errorfound As Boolean = False
-        Dim DEFAULTBITSSTRING As Boolean
+        Dim MasterCodeFailed As Boolean
         Dim stri As String = ""
         Dim fullstr As String = ""
         Dim Accstr As String = ""
@@ -231,8 +231,8 @@ Partial Public Class mainForm
         strMasterCode = "q"
 
         fVXSerial.SetSerialPort("LocalReceive")
-        DEFAULTBITSSTRING = CheckMasterCode(strMasterCode)
-        If DEFAULTBITSSTRING Then
+        MasterCodeFailed = CheckMasterCode(strMasterCode)
+        If MasterCodeFailed Then
             Exit Sub
         End If
         serialTimer.Enabled = False
@@ -428,7 +428,7 @@ Partial Public Class mainForm
         Dim MasterCode() As Byte = New Byte(19) {}
         Dim strMasterCode As String
         Dim Errorfound As Boolean = False
-        Dim DEFAULTBITSSTRING As Boolean
+        Dim MasterCodeFailed As Boolean
         Dim stri As String = ""
         Dim fullstr As String = ""
         Dim Accstr As String = ""
@@ -440,8 +440,8 @@ Partial Public Class mainForm
         strMasterCode = "q"
 
         fVXSerial.SetSerialPort("LocalReceive")
-        DEFAULTBITSSTRING = CheckMasterCode(strMasterCode)
-        If DEFAULTBITSSTRING Then
+        MasterCodeFailed = CheckMasterCode(strMasterCode)
+        If MasterCodeFailed Then
             Exit Sub
         End If
         serialTimer.Enabled = False

@@ -16,7 +16,7 @@ Partial Public Class mainForm
         Dim CheckSumBytes As Byte()
         Dim ReceiveByte As Byte
         Dim Ack As Boolean
-        Dim UserCodeOK As Boolean
+        Dim MasterCodeFailed As Boolean
         Dim WaitTime As Double
         Dim DelayWatch As Stopwatch
         Dim tempCharBytes As Byte()
@@ -47,10 +47,10 @@ Partial Public Class mainForm
 
         TempString = "t"
         fVXSerial.SetSerialPort("LocalReceive")
-        UserCodeOK = CheckMasterCode(TempString)
+        MasterCodeFailed = CheckMasterCode(TempString)
 
         ' The upload proceeds only when CheckMasterCode returns False.
-        If UserCodeOK = True Then
+        If MasterCodeFailed = True Then
             Exit Sub
         End If
         serialTimer.Enabled = False

@@ -18,11 +18,11 @@ Partial Public Class mainForm
         Dim Letter As String = ""
         Dim error_mess As String
         '2014-12-08
-        Dim master_ok As Boolean
+        Dim MasterCodeFailed As Boolean
 
         temps1 = ""
         UpOK = False
-        master_ok = False
+        MasterCodeFailed = False
 
         'MASTER code and HEADER
         If (Debug_EN) Then
@@ -31,9 +31,9 @@ Partial Public Class mainForm
         temps1 = "T"
         fVXSerial.SetSerialPort("LocalReceive")
         'fucction for all VX but VX1? I think is ok for every one also for VX1 because VX1 is handled in more parallel function  
-        master_ok = CheckMasterCode(temps1)
+        MasterCodeFailed = CheckMasterCode(temps1)
         ' When CheckMasterCode returns True, nothing is sent.
-        If master_ok Then
+        If MasterCodeFailed Then
             'Exit from uploading
             Exit Sub
         End If

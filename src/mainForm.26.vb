@@ -29,7 +29,7 @@ Partial Public Class mainForm
         Dim MasterCode As String = ""
         Dim ProgressStep As Double 'increment value granularity for progress bar
         Dim tempstringnew As String
-        Dim GotMasterCode As Boolean
+        Dim MasterCodeFailed As Boolean
         Dim tempstring As String = ""
         Dim tempstring1 As String = ""
         Dim MasterCodeString As String = ""
@@ -41,9 +41,9 @@ Partial Public Class mainForm
         MasterCode = "T"
 
         fVXSerial.SetSerialPort("LocalReceive")
-        GotMasterCode = CheckMasterCode(MasterCode)
+        MasterCodeFailed = CheckMasterCode(MasterCode)
         'if master code exit
-        If GotMasterCode Then
+        If MasterCodeFailed Then
             Exit Sub
         End If
 
@@ -476,7 +476,7 @@ Partial Public Class mainForm
         Dim UploadSuccess As Boolean = False
         Dim code As New List(Of Byte) 'stores code
         Dim codeCount As Integer 'number of codes allowed 
-        Dim GotMasterCode As Boolean
+        Dim MasterCodeFailed As Boolean
         Dim BlockName As String
         BlockName = fVXDatFiles.DataFileName
 
@@ -498,9 +498,9 @@ Partial Public Class mainForm
         MasterCode = "g"
 
         fVXSerial.SetSerialPort("LocalReceive")
-        GotMasterCode = CheckMasterCode(MasterCode)
+        MasterCodeFailed = CheckMasterCode(MasterCode)
         'if master code exit
-        If GotMasterCode Then
+        If MasterCodeFailed Then
             EnableButtons()
             If UploadType = "BLOCK" Then
                 OpenRecent(BlockName)

@@ -13,7 +13,7 @@ Partial Public Class mainForm
     Private Sub Upload4312(ByVal UploadType As String)
         Dim response As String = ""
         Dim ReceivedAck As Boolean
-        Dim MasterMode As Boolean
+        Dim MasterCodeFailed As Boolean
         Dim tempBytes As New List(Of Byte)
 
         ReceivedAck = False
@@ -42,8 +42,8 @@ Partial Public Class mainForm
         response = "g"
         fVXSerial.SetSerialPort("LocalReceive")
         ' A True result stops the upload before the timer is disabled or anything is sent.
-        MasterMode = CheckMasterCode(response)
-        If MasterMode = True Then
+        MasterCodeFailed = CheckMasterCode(response)
+        If MasterCodeFailed = True Then
             If UploadType = "BLOCK" Then OpenRecent(filename)
             Exit Sub
         End If

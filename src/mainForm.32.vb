@@ -19,10 +19,10 @@ Partial Public Class mainForm
         Dim Temp$ = "T"
         Dim Temp2$ = ""
         Dim DataString As String
-        Dim ValidMC As Boolean
+        Dim MasterCodeFailed As Boolean
         fVXSerial.SetSerialPort("LocalReceive")
-        ValidMC = CheckMasterCode(Temp)
-        If ValidMC = False Then
+        MasterCodeFailed = CheckMasterCode(Temp)
+        If MasterCodeFailed = False Then
             '-------------------------------------------------------------------------
             serialTimer.Enabled = False
             Thread.Sleep(1000)

@@ -667,13 +667,13 @@ Partial Public Class mainForm
         End If
         glrc = "p"
         fVXSerial.SetSerialPort("LocalReceive")
-        Dim TBOk As Boolean
+        Dim MasterCodeFailed As Boolean
         Dim Xreply As Object
         Xreply = glrc
         ' A True result from CheckMasterCode ends the upload; False lets it continue.
-        TBOk = CheckMasterCode(Xreply)
+        MasterCodeFailed = CheckMasterCode(Xreply)
         glrc = Xreply
-        If TBOk = True Then
+        If MasterCodeFailed = True Then
             EnableButtons()
             Exit Sub
         End If

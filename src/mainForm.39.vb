@@ -15,7 +15,7 @@ Partial Public Class mainForm
     ''' </summary>
     Private Sub mnuDownloadLogo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDownloadLogo.Click
         Dim myMastercodeForm As New MasterCode(RM, culture, Me.MasterCode, firmwareVersion, PanelType)
-        Dim worked As Boolean = False, passedPrevious As Boolean
+        Dim worked As Boolean = False, MasterCodeFailed As Boolean
         Dim dataReceived As New List(Of Byte), validData As Boolean = False
         Dim inputString As String
         Dim sentMasterCode As String = ""
@@ -68,9 +68,9 @@ Partial Public Class mainForm
         sentMasterCode = "f"
 
         fVXSerial.SetSerialPort("LocalReceive")
-        passedPrevious = CheckMasterCode(sentMasterCode)
+        MasterCodeFailed = CheckMasterCode(sentMasterCode)
         ' A True result ends the handler here, and no blocks are read.
-        If passedPrevious = True Then
+        If MasterCodeFailed = True Then
             EnableButtons()
             Exit Sub
         End If
