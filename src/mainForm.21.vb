@@ -12,9 +12,9 @@ Partial Public Class mainForm
         Dim sendtxt As String = ""
         ' 16 data bytes, one checksum byte and a CR terminator.
         Dim buffer2(17) As Byte
-        Dim psum() As Byte
+        Dim ChecksumBytes() As Byte
         Dim pcheck As Boolean
-        Dim pc As Byte
+        Dim ReplyByte As Byte
         Dim SerialReady As Boolean = False
         Dim PanelReady As Boolean = False
         Dim buffer1 As List(Of Byte)
@@ -24,7 +24,7 @@ Partial Public Class mainForm
         Dim id As String
         Dim txt As String = ""
         Dim temp As Integer
-        Dim rst1 As Integer
+        Dim HalfOffset As Integer
 
         SerialReady = False
         ReDim buffer2(17)
@@ -300,21 +300,21 @@ Partial Public Class mainForm
                     Next
             End Select
             'CONFIRM IF BLOCK IS CORRECTLY DOWNLOADED
-            For rst1 = 0 To 31 Step 16
+            For HalfOffset = 0 To 31 Step 16
                 'Try to upload data 3 time before reporting an error
                 For counter = 1 To 3
                     chksum = 0
 
                     For f = 0 To 15
-                        ' rst1 is 0 or 16 and selects which half of the 32-byte block goes into
+                        ' HalfOffset is 0 or 16 and selects which half of the 32-byte block goes into
                         ' this packet.
-                        buffer2(f) = buffer1.Item(f + rst1)
-                        chksum = chksum + buffer1.Item(f + rst1)
+                        buffer2(f) = buffer1.Item(f + HalfOffset)
+                        chksum = chksum + buffer1.Item(f + HalfOffset)
                     Next
                     ' The checksum byte is the low byte of the sum of the 16 data bytes. For
                     ' example, 16 bytes of 0xFF sum to 4080 (0x0FF0), so 0xF0 is sent.
-                    psum = BitConverter.GetBytes(chksum)
-                    buffer2(16) = psum(0)
+                    ChecksumBytes = BitConverter.GetBytes(chksum)
+                    buffer2(16) = ChecksumBytes(0)
                     buffer2(17) = 13
 
                     ' Stale input is dropped so the reply byte read below belongs to this packet.
@@ -358,14 +358,14 @@ Partial Public Class mainForm
 
                     'If response was detected then read it
                     If Not fVXSerial.SerialTimeout = 0 Then
-                        pc = VXSerialPort.ReadByte
-                        If Debug_EN Then TBDebug.Text = TBDebug.Text & Date.Now.ToString("hh:mm:ss fff") & " <<< " & pc.ToString & vbCrLf
+                        ReplyByte = VXSerialPort.ReadByte
+                        If Debug_EN Then TBDebug.Text = TBDebug.Text & Date.Now.ToString("hh:mm:ss fff") & " <<< " & ReplyByte.ToString & vbCrLf
                         ' 'P' accepts the packet. 'F' waits 1 s and resends the same packet, up to
                         ' 3 tries. Any other byte stops the retries at once with PanelReady False.
-                        If pc = &H50 Then 'expected respond  = P
+                        If ReplyByte = &H50 Then 'expected respond  = P
                             PanelReady = True
                             Exit For
-                        ElseIf pc = &H46 Then 'respond was F that means that there was a communication error
+                        ElseIf ReplyByte = &H46 Then 'respond was F that means that there was a communication error
                             PanelReady = False
                             System.Threading.Thread.Sleep(1000)
                         Else

@@ -30,18 +30,18 @@ Partial Public Class mainForm
         Dim TempByte As Byte
         Dim BlockNumberString As String = ""
         Dim BlockNumberString2 As String
-        Dim PasswordCorrect As Boolean
+        Dim FrameAccepted As Boolean
         Dim UploadError As Boolean
         Dim MasterCodeResult As Boolean
         Dim i, j, SerialSpeed As Integer
         Dim TempString2 As String = ""
         Dim PasswordControl As String = ""
-        Dim datLaout As List(Of Byte)
+        Dim RecordBytes As List(Of Byte)
         Dim CRCBuffer() As Byte
         Dim DataFileName As String
         UploadError = False
-        datLaout = New List(Of Byte)
-        PasswordCorrect = False
+        RecordBytes = New List(Of Byte)
+        FrameAccepted = False
         DataFileName = fVXDatFiles.DataFileName
         PasswordControl = "t"
         fVXSerial.SetSerialPort("LocalReceive")
@@ -82,16 +82,16 @@ Partial Public Class mainForm
                 Case 0 'this is the master data
                     'Title
                     BlockNumberString = Mid(fVXDatFiles(1008), 1, 16)
-                    datLaout.Clear()
+                    RecordBytes.Clear()
                     For i = 1 To BlockNumberString.Length
-                        datLaout.Add(AscW(Mid(BlockNumberString, i, 1)))
+                        RecordBytes.Add(AscW(Mid(BlockNumberString, i, 1)))
                     Next
 
                     ' The master title is padded with spaces to 16 bytes. In record 999 a blank
                     ' title becomes all &HFF instead.
                     If (BlockNumberString.Length < 16) Then
                         For i = 1 To 16 - (BlockNumberString.Length)
-                            datLaout.Add(&H20)
+                            RecordBytes.Add(&H20)
                         Next
                     End If
 
@@ -99,16 +99,16 @@ Partial Public Class mainForm
                     BlockNumberString = Trim(fVXDatFiles(1009))
                     For i = 1 To BlockNumberString.Length
                         If Not (Mid(BlockNumberString, i, 1) Like "[0-9]") Then
-                            datLaout.Add(&HFF)
+                            RecordBytes.Add(&HFF)
                         Else
-                            datLaout.Add(CInt(Mid(BlockNumberString, i, 1)))
+                            RecordBytes.Add(CInt(Mid(BlockNumberString, i, 1)))
                         End If
                     Next
                     ' Password digits are sent as values 0-9 and padded with &HFF to 6 bytes,
                     ' which keeps this record at 32 bytes.
                     If (BlockNumberString.Length < 6) Then
                         For i = 1 To 6 - (BlockNumberString.Length)
-                            datLaout.Add(&HFF)
+                            RecordBytes.Add(&HFF)
                         Next
                     End If
 
@@ -124,7 +124,7 @@ Partial Public Class mainForm
                     ' Any address type other than "Slave" sets the upper nibble. For example, a
                     ' non-Slave device numbered 3 gives 19 (&H13).
                     TempInteger += CInt(Trim(fVXDatFiles(1011)))
-                    datLaout.Add(TempInteger)
+                    RecordBytes.Add(TempInteger)
 
                     'language
                     BlockNumberString = Trim(fVXDatFiles(1012))
@@ -156,33 +156,33 @@ Partial Public Class mainForm
                         Case "Combined"
                             TempInteger += 2
                     End Select
-                    datLaout.Add(TempInteger)
+                    RecordBytes.Add(TempInteger)
 
 
                     BlockNumberString = Trim(fVXDatFiles(1014))
                     For i = 1 To BlockNumberString.Length
                         If Not (Mid(BlockNumberString, i, 1) Like "[0-9]") Then
-                            datLaout.Add(&HFF)
+                            RecordBytes.Add(&HFF)
                         Else
-                            datLaout.Add(CInt(Mid(BlockNumberString, i, 1)))
+                            RecordBytes.Add(CInt(Mid(BlockNumberString, i, 1)))
                         End If
                     Next
                     If (BlockNumberString.Length < 6) Then
                         For i = 1 To 6 - (BlockNumberString.Length)
-                            datLaout.Add(&HFF)
+                            RecordBytes.Add(&HFF)
                         Next
                     End If
 
                     'time from standby to active
                     TempInteger = Trim(fVXDatFiles(1015))
-                    datLaout.Add(TempInteger)
+                    RecordBytes.Add(TempInteger)
 
                     TempInteger = Trim(fVXDatFiles(1016))
-                    datLaout.Add(TempInteger)
+                    RecordBytes.Add(TempInteger)
 
                 Case 1 To 998
 
-                    datLaout.Clear()
+                    RecordBytes.Clear()
 
                     ' Record j is taken from entry j-1, so entries 0 to 997 are sent. Columns: 4-9
                     ' start address, 10-12 group, 13-14 gain, 15-20 short name, 21-36 title. A
@@ -194,13 +194,13 @@ Partial Public Class mainForm
                     If Trim(BlockNumberString2) = "" Then
                         ' A blank title marks the record with &HFF in the first byte. The other 15
                         ' title bytes are still sent as character codes.
-                        datLaout.Add(&HFF)
+                        RecordBytes.Add(&HFF)
                     Else
-                        datLaout.Add(AscW(Mid(BlockNumberString2, 1, 1)))
+                        RecordBytes.Add(AscW(Mid(BlockNumberString2, 1, 1)))
                     End If
 
                     For i = 2 To 16
-                        datLaout.Add(AscW(Mid(BlockNumberString2, i, 1)))
+                        RecordBytes.Add(AscW(Mid(BlockNumberString2, i, 1)))
                     Next
                     'start address
                     BlockNumberString2 = Mid(BlockNumberString, 4, 6)
@@ -223,7 +223,7 @@ Partial Public Class mainForm
 
                     For i = 1 To 6
                         If Mid(BlockNumberString2, i, 1) = (" ") Then
-                            datLaout.Add(&HFF)
+                            RecordBytes.Add(&HFF)
                         Else
                             If Asc(Mid(BlockNumberString2, i, 1)) > 57 Then
                                 Try
@@ -233,11 +233,11 @@ Partial Public Class mainForm
                                 End Try
                                 ' Characters above '9' are sent as their code minus 48, so "A"
                                 ' becomes 17.
-                                datLaout.Add(Asc(TempString2) - 48)
+                                RecordBytes.Add(Asc(TempString2) - 48)
                             Else
                                 ' The one-character string is converted as a number, so "7" is
                                 ' sent as 7 rather than its character code.
-                                datLaout.Add(Mid(BlockNumberString2, i, 1))
+                                RecordBytes.Add(Mid(BlockNumberString2, i, 1))
                             End If
                         End If
                     Next
@@ -248,22 +248,22 @@ Partial Public Class mainForm
                         ' A group that is blank, above 255 or not a number is sent as &HFF.
                         BlockNumberString2 = Trim(Mid(BlockNumberString, 10, 3))
                         If BlockNumberString2 = "" Then
-                            datLaout.Add(&HFF)
+                            RecordBytes.Add(&HFF)
                         ElseIf CInt(BlockNumberString2) > 255 Then
-                            datLaout.Add(&HFF)
+                            RecordBytes.Add(&HFF)
                         Else
-                            datLaout.Add(CInt(BlockNumberString2))
+                            RecordBytes.Add(CInt(BlockNumberString2))
                         End If
                     Catch ex As Exception
-                        datLaout.Add(&HFF)
+                        RecordBytes.Add(&HFF)
                     End Try
                     'gain
                     BlockNumberString2 = Trim(Mid(BlockNumberString, 13, 2))
                     ' A blank gain defaults to 1.
                     If BlockNumberString2 = "" Then
-                        datLaout.Add(&H1)
+                        RecordBytes.Add(&H1)
                     Else
-                        datLaout.Add(CInt(BlockNumberString2))
+                        RecordBytes.Add(CInt(BlockNumberString2))
                     End If
 
 
@@ -271,102 +271,102 @@ Partial Public Class mainForm
                     BlockNumberString2 = Mid(BlockNumberString, 15, 6)
                     For i = 1 To 6
                         If Mid(BlockNumberString2, i, 1) = (" ") Then
-                            datLaout.Add(&HFF)
+                            RecordBytes.Add(&HFF)
                         Else
                             ' Characters are converted as numbers here too, so each non-space must
                             ' be a digit.
-                            datLaout.Add(Mid(BlockNumberString2, i, 1))
+                            RecordBytes.Add(Mid(BlockNumberString2, i, 1))
                         End If
                     Next
                     'not used
 
-                    datLaout.Add(&HFF)
-                    datLaout.Add(&HFF)
+                    RecordBytes.Add(&HFF)
+                    RecordBytes.Add(&HFF)
 
                 Case 999
-                    datLaout.Clear()
+                    RecordBytes.Clear()
                     'Title
                     BlockNumberString = Mid(fVXDatFiles(1017), 1, 16)
-                    datLaout.Clear()
+                    RecordBytes.Clear()
                     If Trim(BlockNumberString) = "" Then
                         For i = 1 To 16
-                            datLaout.Add(&HFF)
+                            RecordBytes.Add(&HFF)
                         Next
                     Else
                         For i = 1 To BlockNumberString.Length
-                            datLaout.Add(AscW(Mid(BlockNumberString, i, 1)))
+                            RecordBytes.Add(AscW(Mid(BlockNumberString, i, 1)))
                         Next
 
 
                         If (BlockNumberString.Length < 16) Then
                             For i = 1 To 16 - (BlockNumberString.Length)
-                                datLaout.Add(&H20)
+                                RecordBytes.Add(&H20)
                             Next
                         End If
                     End If
 
                     ' This loop runs 16 times (&H11 to &H20), which completes the 32 bytes.
                     For i = &H11 To &H20
-                        datLaout.Add(&HFF)
+                        RecordBytes.Add(&HFF)
                     Next
 
                 Case 1000 To 1007
-                    datLaout.Clear()
+                    RecordBytes.Clear()
                     For i = 0 To 31
-                        datLaout.Add(&HFF)
+                        RecordBytes.Add(&HFF)
                     Next
                 Case 1008
-                    datLaout.Clear()
+                    RecordBytes.Clear()
                     BlockNumberString = Trim(fVXDatFiles(1018))
                     If BlockNumberString = "900Series" Then
-                        datLaout.Add(&H1)
+                        RecordBytes.Add(&H1)
                     Else
-                        datLaout.Add(&H0)
+                        RecordBytes.Add(&H0)
                     End If
                     For i = 1 To 31
-                        datLaout.Add(&HFF)
+                        RecordBytes.Add(&HFF)
                     Next
                 Case 1009
-                    datLaout.Clear()
+                    RecordBytes.Clear()
                     'output filters
 
                     TempInteger = Trim(fVXDatFiles(1019))
-                    datLaout.Add(TempInteger)
+                    RecordBytes.Add(TempInteger)
                     For i = 1 To 31
-                        datLaout.Add(&HFF)
+                        RecordBytes.Add(&HFF)
                     Next
                 Case 1010
-                    datLaout.Clear()
+                    RecordBytes.Clear()
                     BlockNumberString = Trim(fVXDatFiles(1020))
                     If BlockNumberString = "Main" Then
-                        datLaout.Add(&H1)
+                        RecordBytes.Add(&H1)
                     Else
-                        datLaout.Add(&H0)
+                        RecordBytes.Add(&H0)
                     End If
                     For i = 1 To 31
-                        datLaout.Add(&HFF)
+                        RecordBytes.Add(&HFF)
                     Next
 
                 Case Else    'these blocks are reserved for the future
-                    datLaout.Clear()
+                    RecordBytes.Clear()
                     For i = 0 To 31
-                        datLaout.Add(&HFF)
+                        RecordBytes.Add(&HFF)
                     Next
             End Select
 
 
             ' Every record is 32 bytes, sent as two 16-byte frames at offsets 0 and 16. Every Case
-            ' above must leave at least 32 bytes in datLaout, or the indexing below throws.
+            ' above must leave at least 32 bytes in RecordBytes, or the indexing below throws.
             For BlockOffset = 0 To &H1F Step 16
                 ' An 'P' reply accepts the frame. An 'F' reply or no reply waits one second and
                 ' resends, up to three times. Any other byte stops the retries at once.
-                For SendAttemps = 1 To 3
+                For SendAttempts = 1 To 3
                     'After that, put checksum into UploadBuffer(16)
                     TempInteger = 0
 
                     For i = 0 To 15
-                        UploadBuffer(i) = datLaout(i + BlockOffset)
-                        TempInteger += datLaout(i + BlockOffset)
+                        UploadBuffer(i) = RecordBytes(i + BlockOffset)
+                        TempInteger += RecordBytes(i + BlockOffset)
                     Next
                     ' The check byte is the low byte of the sum of the 16 data bytes (element 0 of
                     ' GetBytes on little-endian Windows). For example, bytes summing to 419
@@ -417,26 +417,26 @@ Partial Public Class mainForm
                             TBDebug.Text = TBDebug.Text & DateTime.Now.ToString("hh:mm:ss fff") + " <<< " + TempByte.ToString + vbNewLine
                         End If
                         If TempByte = &H50 Then 'P
-                            PasswordCorrect = True
+                            FrameAccepted = True
                             Exit For
                         ElseIf TempByte = &H46 Then 'F
-                            PasswordCorrect = False
+                            FrameAccepted = False
                             Thread.Sleep(1000)
                         Else 'neither P or F
-                            PasswordCorrect = False
+                            FrameAccepted = False
                             Exit For
                         End If
                     Else
-                        PasswordCorrect = False
+                        FrameAccepted = False
                         Thread.Sleep(1000)
                     End If
                 Next
-                If Not PasswordCorrect Then Exit For
+                If Not FrameAccepted Then Exit For
                 'CHECK PASSWORD CODE
                 Thread.Sleep(10)
             Next
 
-            If Not PasswordCorrect Then
+            If Not FrameAccepted Then
                 ' The message carries j, the index of the record that failed.
                 MsgBox(RM.GetString("UploadError", culture) + "(" + j.ToString + ")")
 
