@@ -35,7 +35,6 @@ Partial Public Class mainForm
         Dim myDateStr As String
         Dim cc, j As Integer
         Dim myException As Exception
-        Dim TmpStr As String
         Dim InitOK As Boolean
 
         TradeStartTime.Text = ""
@@ -44,7 +43,7 @@ Partial Public Class mainForm
 
         'Set SerialPort to LocalRecieve, beacuse the if case is initiated by the computer and not an answer or notification from the device
         fVXSerial.SetSerialPort("LocalReceive")
-        TmpStr = SendWake("!")
+        SendWake("!")
 
         'Wake device
         InitOK = False
@@ -174,8 +173,6 @@ Partial Public Class mainForm
             myDateStr = myDateStr + "0" + myStr
         End If
 
-        TmpStr = myDateStr
-
         Try
             ' Only the time part matters; 1 January 1800 is just a carrier date. Fields the picker
             ' rejects leave it unchanged, but the message below still shows the text.
@@ -186,7 +183,7 @@ Partial Public Class mainForm
         fVXSerial.SetSerialPort("ResetReceive")
 
         Me.Cursor = Cursors.Default
-        MessageBox.Show(RM.GetString("DeviceTradeStart", culture) + " " + TmpStr)
+        MessageBox.Show(RM.GetString("DeviceTradeStart", culture) + " " + myDateStr)
 
     End Sub
 
@@ -207,7 +204,6 @@ Partial Public Class mainForm
         Dim myDateStr As String
         Dim cc, j As Integer
         Dim myException As Exception
-        Dim TmpStr As String
         Dim InitOK As Boolean
 
         TradeEndTime.Text = ""
@@ -216,7 +212,7 @@ Partial Public Class mainForm
 
         'Set SerialPort to LocalRecieve, beacuse the if case is initiated by the computer and not an answer or notification from the device
         fVXSerial.SetSerialPort("LocalReceive")
-        TmpStr = SendWake("!")
+        SendWake("!")
 
         'Wake device
         InitOK = False
@@ -333,8 +329,6 @@ Partial Public Class mainForm
             myDateStr = myDateStr + "0" + myStr
         End If
 
-        TmpStr = myDateStr
-
         Try
             TradeEndTime.Value = New Date(1800, 1, 1, inList.Item(4), inList.Item(3), inList.Item(2))
         Catch myException
@@ -343,7 +337,7 @@ Partial Public Class mainForm
         fVXSerial.SetSerialPort("ResetReceive")
 
         Me.Cursor = Cursors.Default
-        MessageBox.Show(RM.GetString("DeviceTradeEnd", culture) + " " + TmpStr)
+        MessageBox.Show(RM.GetString("DeviceTradeEnd", culture) + " " + myDateStr)
 
     End Sub
 
