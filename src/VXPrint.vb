@@ -114,6 +114,17 @@ Public Class VXPrint
             e.Graphics.PageUnit = GraphicsUnit.Point
             e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
         End If
+        ' A ranged pass first lays out the pages before its From page on a blank page, so this
+        ' page starts at its own record and section under its own number.
+        If fPageNumber < APrintRangeFrom Then
+            Dim FromPage As Integer = APrintRangeFrom
+            APrintRangeFrom = 0
+            Using Scratch As New Bitmap(1, 1), ScratchGraphics As Graphics = Graphics.FromImage(Scratch)
+                Do While fPageNumber < FromPage
+                    aPrintDocument_PrintPage(sender, New Printing.PrintPageEventArgs(ScratchGraphics, e.MarginBounds, e.PageBounds, e.PageSettings))
+                Loop
+            End Using
+        End If
 
         If fPageNumber = 1 Then
 
@@ -1197,6 +1208,8 @@ Public Class VXPrint
             End If
             fPageNumber = fPageNumber + 1
         End If
+        ' A ranged pass ends after its To page.
+        If APrintRangeTo > 0 And fPageNumber > APrintRangeTo Then e.HasMorePages = False
 
         ' Runs only on a pass with no page range, which includes every preview render. On the last
         ' page it stores the page count, sets the toolbar to "1 of N" and returns fPageNumber to
@@ -1447,13 +1460,14 @@ Public Class VXPrint
     End Sub
 
     ''' <summary>
-    ''' Runs a new pass to the printer. PrintWhat is cleared so the pass starts with the apartment
-    ''' list.
+    ''' Runs a new pass to the printer. PrintWhat and TempAptIndex are cleared so the pass starts with
+    ''' the apartment list at its first record.
     ''' </summary>
     Private Sub TSBPrint_Click(ByVal sender As System.Object, _
                      ByVal e As System.EventArgs) Handles TSBPrint.Click
         Dim AnEx As Exception
         PrintWhat = ""
+        TempAptIndex = 0
         fPageNumberTemp = fPageNumber
         ' The dialog opens preset to the whole document, whose length is known only after the
         ' preview has rendered; with no page rendered (no printer) it is 0 to 0, since a From
@@ -1474,8 +1488,8 @@ Public Class VXPrint
                 Else
                     APrintRangeTo = TotalPrintPages
                 End If
-                ' The pass starts numbering at the chosen From page.
-                fPageNumber = APrintRangeFrom
+                ' The pass starts at page 1; PrintPage lays out the pages before From unprinted.
+                fPageNumber = 1
             Else
                 ' Printing everything also reruns the end-of-pass update in PrintPage, which
                 ' resets the page count and the toolbar.

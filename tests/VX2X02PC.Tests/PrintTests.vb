@@ -56,9 +56,12 @@ Public Class PrintTests
         End Using
     End Function
 
-    ''' <summary>25 apartments fill two pages, 50 codes two more and 10 cards the last.</summary>
+    ''' <summary>
+    ''' 25 apartments fill two pages, 50 codes two more and 10 cards the last; Print of pages 2 to 3
+    ''' prints just those two, numbered and listed as in the preview.
+    ''' </summary>
     <Fact>
-    Public Sub PreviewOfA4212PagesThroughApartmentsCodesAndCards()
+    Public Sub PreviewOfA4212PagesThroughApartmentsCodesAndCardsAndPrintsPages2To3()
         Try
             F.mnu4212.PerformClick()
             For Memory = 1 To 25
@@ -76,6 +79,25 @@ Public Class PrintTests
             Assert.Equal(5, Pages.Count)
             Assert.Equal(5, Total)
             Assert.Equal({"", "", "CODES", "CODES", "PROX"}, Lists.ToArray())
+            Using Preview As New VX2X02PC.VXPrint(Field(F, "fVXSettings"), Data), Poll As New Timer With {.Interval = 20}
+                Preview.aPrintDocument.PrintController = New PreviewPrintController()
+                Preview.aPrintDocument.Print()
+                ' Each printed page's number, and the list the next page goes on with.
+                Dim Printed As New List(Of String)
+                AddHandler Preview.aPrintDocument.PrintPage, Sub() Printed.Add(CInt(Field(Preview, "fPageNumber")) - 1 & " " & CStr(Field(Preview, "PrintWhat")))
+                AddHandler Poll.Tick, Sub()
+                                          For Each Dialog As Form In Application.OpenForms.Cast(Of Form).Where(Function(Open) Open.Modal AndAlso Open.DialogResult = DialogResult.None).ToList()
+                                              Dim Range = Dialog.Controls.OfType(Of GroupBox).Single(Function(Box) Box.Text = "Print range").Controls
+                                              Range.OfType(Of RadioButton).Single(Function(Choice) Choice.Text = "Pa&ges").Checked = True
+                                              Dim FromTo = Range.OfType(Of TextBox).OrderBy(Function(Box) Box.Left).ToArray()
+                                              FromTo(0).Text = "2" : FromTo(1).Text = "3"
+                                              Dialog.AcceptButton.PerformClick()
+                                          Next
+                                      End Sub
+                Poll.Start()
+                CallPrivate(Preview, "TSBPrint_Click", Preview.TSBPrint, EventArgs.Empty)
+                Assert.Equal({"2 CODES", "3 CODES"}, Printed.ToArray())
+            End Using
         Finally
             Restore()
         End Try
