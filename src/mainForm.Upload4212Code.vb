@@ -88,7 +88,7 @@ Partial Public Class mainForm
                         ' The number is split into high and low byte. Up to 999 (3E7 hex) the high
                         ' byte stays below 80 hex, leaving bit 7 for the flag: 300 gives 01 2C, or
                         ' 81 2C with the flag.
-                        Dim tempArray As Byte() = BitConverter.GetBytes(CInt(Trim(Mid(TempDataString, 5, 3))))
+                        Dim tempArray As Byte() = BitConverter.GetBytes(CInt(Trim(Mid(TempInfoString, 5, 3))))
                         If Mid(TempInfoString, 24, 1) = "1" Then
                             RecData(0) = tempArray(1) + &H80
                         Else
