@@ -630,7 +630,7 @@ Partial Public Class mainForm
             Next
         Catch ex As Exception
             tmpStr = "    ERROR                           "
-            fVXDatFiles.UpdateListLine(tmpStr, lineNo)
+            fVXDatFiles.UpdateListLine(tmpStr, VScrollBarCode.Value - 1 + k + OffSet)
             tmpStr = ""
         End Try
         UpdateView()

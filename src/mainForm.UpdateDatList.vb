@@ -967,10 +967,10 @@ Partial Public Class mainForm
                         tmpStr = ""
                     Next
                 Catch ex As Exception
-                    ' indexNo is the row that failed. If CInt itself threw, it is the row before.
-                    ' No further codes are written this pass.
+                    ' Only the failing row is overwritten with this marker, at the line it shows
+                    ' (its ID may be what failed). No further codes are written this pass.
                     tmpStr = "    ERROR                           "
-                    fVXDatFiles.UpdateListLine(tmpStr, indexNo)
+                    fVXDatFiles.UpdateListLine(tmpStr, VScrollBarCode.Value - 1 + x + aptFirstLineCon)
                     tmpStr = ""
 
                 End Try
