@@ -481,12 +481,15 @@ Partial Public Class mainForm
                 ' with the card data is awaited.
                 If InData(2) <> &HFF Then Exit Sub
                 Dim rThread As Thread = New System.Threading.Thread(AddressOf GetReportResponse)
+                Dim rslowdown As UInt16 = 0
                 rThread.Start()
-                ' This wait has no time limit and ends only when the read returns. DoEvents keeps
-                ' the form responsive, which is why the caller disables all read buttons first.
+                ' This wait is bounded as in ReceiveReport. DoEvents keeps the form responsive,
+                ' which is why the caller disables all read buttons first.
                 Do
                     Application.DoEvents()
-                Loop While rThread.ThreadState <> System.Threading.ThreadState.Stopped
+                    rslowdown = rslowdown + 1
+                    System.Threading.Thread.Sleep(1)
+                Loop While rThread.ThreadState <> System.Threading.ThreadState.Stopped And rslowdown <= 20000
                 If rThread.ThreadState = System.Threading.ThreadState.Running Then
                     rThread.Abort()
                     MessageBox.Show(RM.GetString("NoResponse", culture), RM.GetString("Timeout", culture))
