@@ -233,7 +233,8 @@ Partial Public Class mainForm
         Dim TempString2 As String = ""
 
         FilePath = fVXDatFiles.DataFileName
-        ' LCD text is converted from UTF-16 to code page 855, so each character becomes one byte.
+        ' The name and LCD text are converted from UTF-16 to code page 855, so each character
+        ' becomes one byte.
         AsciiEncoding = System.Text.Encoding.GetEncoding(855)
         UnicodeEncoding = System.Text.Encoding.Unicode
         ComString = "T"
@@ -284,7 +285,7 @@ Partial Public Class mainForm
                     tempStr = Mid(fVXDatFiles(1008), 1, 16)
                     CommandList.Clear()
                     For j = 1 To tempStr.Length
-                        CommandList.Add(AscW(Mid(tempStr, j, 1)))
+                        CommandList.Add(AsciiEncoding.GetBytes(Mid(tempStr, j, 1))(0))
                     Next
                     If tempStr.Length < 16 Then
                         For j = 1 To 16 - tempStr.Length
