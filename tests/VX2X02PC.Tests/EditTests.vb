@@ -203,6 +203,14 @@ Public Class EditTests
             F.BuCodeClear2.PerformClick()
             F.BuCodeDisable10.PerformClick()
             Assert.Equal({"1   2  4321  0", "2   TTT9999  0", "3".PadRight(13) & "0"}, {Data(1300), Data(1301), Data(1302)})
+            ' A code line with no ID is marked as an error, by an edit and by Clear; the line above
+            ' it stays.
+            Data.UpdateListLine("    2  5555  1", 1301)
+            F.UpdateView()
+            F.updatedatList()
+            Assert.Equal({"1   2  4321  0", "    ERROR"}, {Data(1300), Data(1301).TrimEnd()})
+            F.BuCodeClear0.PerformClick()
+            Assert.Equal({"1".PadRight(13) & "0", "    ERROR"}, {Data(1300), Data(1301).TrimEnd()})
         Finally
             Restore()
         End Try

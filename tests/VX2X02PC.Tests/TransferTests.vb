@@ -183,6 +183,16 @@ Public Class TransferTests
         Assert.False(F.mnuUploadApartments.Available Or F.mnuDownloadApartments.Available)
     End Sub
 
+    ''' <summary>A Cyrillic system name goes to a 2202 in code page 855, as its apartment names do.</summary>
+    <Fact>
+    Public Sub CyrillicSystemNameIsUploadedTo2202InCodePage855()
+        Using Panel As New PanelStandIn("2202")
+            Prepare(F.mnu2202, Lines(Residents, "1008", "ДОМ 7"))
+            Assert.Empty(Run(F.UploadAllToolStripMenuItem, 0, 1))
+            Assert.Equal(System.Text.Encoding.GetEncoding(855).GetBytes("ДОМ 7".PadRight(16)), File.ReadAllBytes(Panel.MemoryFile).Take(16))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub RoundTripConcierge69AndLowerSends256BlocksAt2400AndReadsThemBack()
         RoundTrip("2200-254", F.mnu2202, Lines(Residents, "1008", "HELLO THERE", "1009", "654321", "1011", "3", "1012", "French", "1014", "123456", "1015", "40", "1016", "7", "1017", "SECOND LINE", "1018", "900Series"), 1, 1)
@@ -254,10 +264,12 @@ Public Class TransferTests
         End Using
     End Sub
 
+    ''' <summary>Card 20 is not on screen, so its code line has no user: the card's own goes up.</summary>
     <Fact>
     Public Sub CodesAndCardsTogetherAtSecurityLevel1KeepTradeCodesEnabled()
         Dim Expected As Dictionary(Of Integer, String) = Lines({}, "1300", "1   1  1234561", "1301", "2   TTT9876541", "1302", "3   2  5555550",
-            "5000", "1   1  12      34567   1123456", "5001", "2   TTT65535   65535   1987654", "5002", "3   2  300     40000   0555555")
+            "5000", "1   1  12      34567   1123456", "5001", "2   TTT65535   65535   1987654", "5002", "3   2  300     40000   0555555",
+            "5019", "20  2  300     40001   1654321")
         Using Panel As New PanelStandIn("4312")
             Prepare(F.mnu4312, Expected)
             F.CBSecurityLevel.SelectedIndex = 1
